@@ -1,0 +1,62 @@
+Partial Class Allround_Effektivzinsrechner
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonNeu As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonSpeichern As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Berechnen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents p As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PDF_Export As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÖffnenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SpeichernUnterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpeichernUnterToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DruckenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BeendenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BearbeitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RückgängigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AusschneidenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EinfügenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HilfeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents check1 As System.Windows.Forms.CheckBox
+    Friend WithEvents sst As System.Windows.Forms.StatusStrip
+    Friend WithEvents TTs As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents label15 As System.Windows.Forms.Label
+    Friend WithEvents label16 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Combo5 As System.Windows.Forms.ComboBox
+    Friend WithEvents check2 As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Datumrech As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents Abstand As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Ratzahl As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Beschreibung As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Betrag As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Begdatum As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Delta As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Delta2 As C1.Win.C1Input.C1TextBox
+
+End Class

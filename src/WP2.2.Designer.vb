@@ -1,0 +1,66 @@
+Partial Class WP2
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÖffnenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SpeichernUnterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpeichernUnterToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DruckenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BeendenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BearbeitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RückgängigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AusschneidenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EinfügenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HilfeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonNeu As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonSpeichern As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Berechnen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents p As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PDF_Export As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabA As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Combo4 As System.Windows.Forms.ComboBox
+    Friend WithEvents fgzins As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents check1 As System.Windows.Forms.CheckBox
+    Friend WithEvents sst As System.Windows.Forms.StatusStrip
+    Friend WithEvents TTs As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Notiz As C1.Win.C1Input.C1TextBox
+    Friend WithEvents ErgBox As System.Windows.Forms.GroupBox
+    Friend WithEvents fg As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Combo5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents fgEffzins As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents BookA As C1.C1Excel.C1XLBook
+    Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
+    Friend WithEvents combo7 As System.Windows.Forms.ComboBox
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents fgG As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents fgV As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents EG As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents fgJ As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents AK As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+End Class

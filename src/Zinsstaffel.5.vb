@@ -1,0 +1,232 @@
+Partial Public Class Zinsstaffel
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Arranges the result view picked in Combo8. Grids not in use are moved to 10000,10000 rather
+    ''' than hidden, so they keep their contents.
+    ''' </summary>
+    Private Sub ergebnisdarstellung()
+
+        Dim oStyl As C1.Win.C1FlexGrid.CellStyle
+        Dim rg As C1.Win.C1FlexGrid.CellRange
+        Try
+            fgErg(0, 3) = "Betrag"
+            Select Case Combo8.SelectedIndex
+                Case 0 'Übersicht
+                    GroupBox5.Location = New Point(687, 10)
+                    ' All columns are set to width 0 first, so only the columns given a width
+                    ' below stay visible.
+                    For i = 0 To fgErg.Cols.Count - 1
+                        fgErg.Cols(i).Width = 0
+                    Next
+                    fgErg.Location = New Point(9, 50)
+                    fgEffzins.Location = New Point(10000, 10000)
+                    fgK.Location = New Point(10000, 10000)
+                    fgErg.Cols(3).Format = "##,##0.00"
+                    fgErg.Cols(1).Width = 70
+                    fgErg.Cols(3).Width = 80
+                    fgErg.Cols(7).Width = 120
+                    fgErg.Cols(20).Width = 80
+                    fgErg.Cols(21).Width = 80
+                    fgErg.Width = 455
+                    fgErg.Select(0, 0, 0, 0)
+                Case 1 'Detail netto
+                    GroupBox5.Location = New Point(687, 10)
+                    For i = 0 To fgErg.Cols.Count - 1
+                        fgErg.Cols(i).Width = 0
+                    Next
+                    fgErg.Location = New Point(9, 50)
+                    fgEffzins.Location = New Point(10000, 10000)
+                    fgK.Location = New Point(10000, 10000)
+                    fgErg.Cols(3).Format = "##,##0.00"
+                    fgErg.Cols(1).Width = 70
+                    fgErg.Cols(3).Width = 80
+                    fgErg.Cols(7).Width = 140
+                    fgErg.Cols(18).Width = 80
+                    fgErg.Cols(19).Width = 80
+                    fgErg.Cols(20).Width = 80
+                    fgErg.Cols(21).Width = 80
+                    fgErg.Width = 635
+                    fgErg.Select(0, 0, 0, 0)
+                Case 2 '2 Detail brutto
+                    GroupBox5.Location = New Point(687, 10)
+                    For i = 0 To fgErg.Cols.Count - 1
+                        fgErg.Cols(i).Width = 0
+                    Next
+                    fgErg.Location = New Point(9, 50)
+                    fgEffzins.Location = New Point(10000, 10000)
+                    fgK.Location = New Point(10000, 10000)
+                    fgErg.Cols(3).Format = "##,##0.00"
+                    fgErg.Cols(1).Width = 70
+                    fgErg.Cols(3).Width = 80
+                    fgErg.Cols(7).Width = 140
+                    fgErg.Cols(17).Width = 40
+                    fgErg.Cols(18).Width = 80
+                    fgErg.Cols(19).Width = 80
+                    fgErg.Cols(20).Width = 80
+                    fgErg.Cols(21).Width = 80
+                    fgErg.Width = 675
+                    fgErg.Select(0, 0, 0, 0)
+                Case 3 '3 Detail Effektivzins
+                    ' This x position puts GroupBox5 far outside the form, so it is out of view in
+                    ' this view only.
+                    GroupBox5.Location = New Point(68700, 10)
+                    For i = 0 To fgErg.Cols.Count - 1
+                        fgErg.Cols(i).Width = 0
+                    Next
+                    fgErg.Location = New Point(9, 50)
+                    fgEffzins.Location = New Point(10000, 10000)
+                    fgK.Location = New Point(10000, 10000)
+                    fgErg.Cols(3).Format = "##,##0.00"
+                    fgErg.Cols(1).Width = 70
+                    fgErg.Cols(3).Width = 80
+                    fgErg.Cols(7).Width = 140
+                    fgErg.Cols(9).Width = 50
+                    fgErg.Cols(10).Width = 50
+                    fgErg.Cols(12).Width = 50
+                    fgErg.Cols(13).Width = 50
+                    fgErg.Cols(17).Width = 40
+                    fgErg.Cols(18).Width = 80
+                    fgErg.Cols(19).Width = 80
+                    fgErg.Cols(20).Width = 80
+                    fgErg.Cols(21).Width = 80
+                    fgErg.Width = 875
+                    fgErg.Select(0, 0, 0, 0)
+                Case 4
+                    GroupBox5.Location = New Point(687, 10)
+                    fgErg.Location = New Point(10000, 10000)
+                    fgK.Location = New Point(10000, 10000)
+                    fgEffzins.Location = New Point(9, 50)
+                    fgEffzins.Height = fgErg.Height
+                    fgEffzins.Width = 622
+                    ' The target is sized before copying so every index exists. fgEff must already
+                    ' be set, or the error goes to the Catch below.
+                    fgEffzins.Rows.Count = fgEff.Rows.Count
+                    fgEffzins.Cols.Count = fgEff.Cols.Count
+                    For i = 0 To fgEff.Rows.Count - 1
+                        For j = 0 To fgEff.Cols.Count - 1
+                            fgEffzins(i, j) = fgEff(i, j)
+                        Next
+                    Next
+                    fgEffzins.Cols(0).Width = 0
+                    fgEffzins.Cols(1).Width = 70
+                    fgEffzins.Cols(2).Width = 80
+                    fgEffzins.Cols(3).Width = 120
+                    ' Column 4 shows only for calculation type 0. Otherwise column 5 is widened to
+                    ' take its place.
+                    If Me.Combo6.SelectedIndex = 0 Then
+                        fgEffzins.Cols(4).Width = 40
+                        fgEffzins.Cols(5).Width = 50
+                    Else
+                        fgEffzins.Cols(4).Width = 0
+                        fgEffzins.Cols(5).Width = 90
+                    End If
+                    fgEffzins.Cols(6).Width = 105
+                    fgEffzins.Cols(7).Width = 90
+                    fgEffzins.Cols(8).Width = 95
+                    fgEffzins.Width = 675
+
+                    fgEffzins.Cols(2).Format = "##,##0.00"
+                    fgEffzins.Cols(3).Format = "##,##0.00"
+                    ' Only calculation type 3 shows column 5 with three decimals. All other types
+                    ' show whole numbers.
+                    If Combo6.SelectedIndex = 3 Then
+                        fgEffzins.Cols(5).Format = "##,##0.000"
+                    Else
+                        fgEffzins.Cols(5).Format = "##,##0"
+                    End If
+                    fgEffzins.Cols(6).Format = "##,##0.00000"
+                    fgEffzins.Cols(7).Format = "##,##0.00"
+                    fgEffzins.Cols(8).Format = "##,##0.00"
+
+                    fgEffzins.Rows(0).TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter
+                    fgEffzins.Select(0, 0, 0, 0)
+                Case 5
+                    GroupBox5.Location = New Point(10000, 10)
+                    fgK.Select(0, 0, 0, 0)
+                    oStyl = fgK.Styles.Add("Rechts")
+                    oStyl.TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.RightCenter
+                    rg = fgK.GetCellRange(1, 2, fgK.Rows.Count - 1, fgK.Cols.Count - 1)
+                    rg.Style = fgK.Styles("Rechts")
+
+                    fgErg.Location = New Point(10000, 10000)
+                    fgK.Location = New Point(9, 50)
+                    fgEffzins.Location = New Point(10000, 10000)
+                    fgK.Cols.Count = fgZins.Cols.Count
+                    ' Adds room for the summary lines below the rate table. The row count is
+                    ' trimmed again at the end.
+                    fgK.Rows.Count = fgK.Rows.Count + 10
+                    ' A height of 0 hides the header row of the summary grid.
+                    fgK.Rows(0).Height = 0
+                    fgK.Cols(0).Width = 0
+                    fgK.Cols(1).Width = 120
+                    For i = 2 To fgK.Cols.Count - 1
+                        fgK.Cols(i).Width = 100
+                    Next
+                    ' Column 8 stays hidden even though the loop above gave it a width.
+                    fgK.Cols(8).Width = 0
+                    fgK.Width = 845
+                    fgK(1, 1) = "Zinssätze:"
+                    ' Copies rate rows until the first one whose column 1 is empty. Each row lands
+                    ' two rows lower, because row 1 holds the "Zinssätze:" heading.
+                    For i = 0 To fgZins.Rows.Count - 1
+                        If fgZins(i, 1) <> "" Then
+                            For j = 1 To fgZins.Cols.Count - 1
+                                fgK(i + 2, j) = fgZins(i, j)
+                            Next
+                        Else
+                            Exit For
+                        End If
+                    Next
+                    ' After Exit For, i is the index of the first fgZins row with an empty column
+                    ' 1. If no row is empty, i is fgZins.Rows.Count. Example: rows 0–3 filled and
+                    ' row 4 empty copy into fgK rows 2–5, i is 4, and labels start at row 7,
+                    ' leaving row 6 blank.
+                    i = i + 3
+                    fgK(i, 1) = "Zinsverrechnung"
+                    fgK(i, 2) = Combo4.Text
+                    i = i + 1
+                    fgK(i, 1) = "Verzinsungsmethode"
+                    fgK(i, 2) = combo7.Text
+                    ' Skipping two rows leaves a blank line before the summary block.
+                    i = i + 2
+                    fgK(i, 1) = "Zusammenfassung:"
+                    ' My.Forms returns the default instance of that form, creating it if needed.
+                    ' The date text comes from that instance.
+                    fgK(i, 2) = "per " & My.Forms.Zinsstaffel_Abfrage.Kontoschluss_Datum.Text
+                    i = i + 1
+                    fgK(i, 1) = "Effektivzins"
+                    ' Unlike the amounts below, this value is written without a format.
+                    fgK(i, 2) = Erg_.Value
+                    i = i + 1
+                    fgK(i, 1) = "Berechnungsart"
+                    fgK(i, 2) = Combo6.Text
+                    i = i + 1
+                    fgK(i, 1) = "Einzahlungen"
+                    fgK(i, 2) = Format(Einzahlungen.Value, "###,##.00")
+                    i = i + 1
+                    fgK(i, 1) = "Auszahlungen"
+                    fgK(i, 2) = Format(Auszahlungen.Value, "###,##.00")
+                    i = i + 1
+                    fgK(i, 1) = "Bankgebühr-/Gutschrift"
+                    fgK(i, 2) = Format(Bankgeb.Value, "###,##.00")
+                    i = i + 1
+                    fgK(i, 1) = "Guthabenzinsen"
+                    fgK(i, 2) = Format(Guthabzinsen.Value, "###,##.00")
+                    i = i + 1
+                    fgK(i, 1) = "Kreditzinsen"
+                    fgK(i, 2) = Format(Kreditzinsen.Value, "###,##.00")
+                    i = i + 1
+                    fgK(i, 1) = "Endsaldo"
+                    fgK(i, 2) = Format(Endsaldo.Value, "###,##.00")
+                    i = i + 1
+                    ' Endsaldo sits at row i - 1, so this keeps exactly one empty row after it.
+                    fgK.Rows.Count = i + 1
+            End Select
+        Catch exc As Exception
+            ' Errors are shown to the user and not rethrown. The layout may stay half arranged.
+            MsgBox("Fehler: " & exc.Message)
+        End Try
+    End Sub
+
+End Class
