@@ -274,7 +274,7 @@ Partial Public Class Allround_Effektivzinsrechner
                     End If
 
                     GroupBoxE.Visible = True : GroupBox4.Visible = False
-                    PDF_Export.Enabled = True : ToolStripExcel.Enabled = True : Drucken.Enabled = True
+                    PDF_Export.Enabled = True : ToolStripExcel.Enabled = True : p.Enabled = True
 
                     ' The bottom-right cell of fgEff is highlighted, except for the payback table.
                     Dim cr As CellRange = fgEff.GetCellRange(fgEff.Rows.Count - 1, fgEff.Cols.Count - 1, fgEff.Rows.Count - 1, fgEff.Cols.Count - 1)

@@ -22,7 +22,7 @@ Partial Module Steuermodul
         ' On the last row, if its date is not 31 December, fixed costs are prorated by the
         ' interest days since the previous 31 December over a 360-day year. For example, 90 days
         ' gives a quarter of Fix_Kost.
-        If i = fg.rows.count - 1 And (Month(Datum) <> 12 Or Day(Datum) <> 31) Then
+        If i = fg.rows.count - 1 And (Month(Datum) <> 12 Or DateAndTime.Day(Datum) <> 31) Then
             j = Datum.Year - 1
             GVDatum = "31.12." & CStr(j)
             Call ZinstagePANGV(GVDatum, Datum, Tage)

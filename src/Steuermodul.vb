@@ -21,6 +21,7 @@ Partial Module Steuermodul
     Public Next_Fondsumschichtungsjahr As Short
     Public Anz_Fondsjahre As Short
     Public agio_Proz As Double
+    Public Ausschüttungs_Satz As Double
     Public Vertragsbeginn_LV As Date
     Public Geburtsdatum As Date
 

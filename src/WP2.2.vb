@@ -6,8 +6,6 @@ Imports C1.C1Pdf
 Partial Public Class WP2
     Inherits System.Windows.Forms.Form
 
-	Private abbruch As Boolean
-	Private datok As Boolean
 
     ''' <summary>
     ''' Empty text is turned into 0 before the comparison so CDbl does not throw. The comparison is

@@ -1,0 +1,107 @@
+Imports C1.Win.C1FlexGrid
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
+
+''' <summary>
+''' Excel export of the calculators' result grids: "Excel-Export" on every calculator's toolbar.
+''' </summary>
+Module ExcelExport1
+
+    ''' <summary>
+    ''' Writes the grid as displayed (visible rows and columns, header rows in bold, numbers with the
+    ''' column's format, dates as dates) to the workbook Speicherort. The globals Kopfzeile and
+    ''' Fußzeile, which the callers build with Excel's header/footer codes (&amp;L, &amp;R, &amp;D,
+    ''' &amp;P, &amp;N), become the sheet's page header and footer. Then the workbook is opened; where
+    ''' no program opens it, a message tells where it was saved. Every caller passes True but
+    ''' Skonto, and nothing in them shows what that switches, so the sheet is written the same either way.
+    ''' </summary>
+    Public Sub Excel_Export(ByVal fg As C1FlexGrid, ByVal Speicherort As String, ByVal Wahl As Boolean)
+        Dim book As New HSSFWorkbook()
+        Dim sheet As ISheet = book.CreateSheet("Tabelle1")
+        Dim fett As IFont = book.CreateFont()
+        fett.IsBold = True
+        Dim stile As New Dictionary(Of String, ICellStyle)
+        Dim z As Integer = 0
+        For r As Integer = 0 To fg.Rows.Count - 1
+            If fg.Rows(r).Height = 0 Then Continue For
+            Dim zeile As IRow = sheet.CreateRow(z)
+            Dim s As Integer = 0
+            For c As Integer = 0 To fg.Cols.Count - 1
+                If fg.Cols(c).Width = 0 Then Continue For
+                If z = 0 Then sheet.SetColumnWidth(s, Math.Min(255 * 256, fg.Cols(c).Width * 256 \ 7))
+                Dim wert As Object = fg(r, c)
+                Dim typ As Type = If(fg.Rows(r).DataType, fg.Cols(c).DataType)
+                ' Callers type a column as Date just before the export, so its cells may still hold text.
+                If TypeOf wert Is String AndAlso typ IsNot Nothing AndAlso r >= fg.Rows.Fixed Then
+                    Dim d As Date, x As Double
+                    If typ Is GetType(Date) AndAlso Date.TryParse(wert, d) Then wert = d
+                    If typ IsNot GetType(Date) AndAlso typ IsNot GetType(String) AndAlso Double.TryParse(wert, x) Then wert = x
+                End If
+                Dim zelle As ICell = zeile.CreateCell(s)
+                Dim format As String = ""
+                If r < fg.Rows.Fixed Then
+                    If wert IsNot Nothing Then zelle.SetCellValue(Convert.ToString(wert))
+                    format = "fett"
+                ElseIf TypeOf wert Is Date Then
+                    zelle.SetCellValue(CDate(wert))
+                    format = "dd.mm.yyyy"
+                ElseIf wert IsNot Nothing AndAlso Not TypeOf wert Is String AndAlso IsNumeric(wert) Then
+                    zelle.SetCellValue(CDbl(wert))
+                    format = fg.Cols(c).Format
+                    ' Only the custom number formats (such as "##,##0.00") read the same in Excel.
+                    If format Is Nothing OrElse format.IndexOfAny("0#".ToCharArray()) < 0 Then format = ""
+                ElseIf wert IsNot Nothing Then
+                    zelle.SetCellValue(Convert.ToString(wert))
+                End If
+                If format <> "" Then
+                    If Not stile.ContainsKey(format) Then
+                        Dim stil As ICellStyle = book.CreateCellStyle()
+                        If format = "fett" Then stil.SetFont(fett) Else stil.DataFormat = book.CreateDataFormat().GetFormat(format)
+                        stile(format) = stil
+                    End If
+                    zelle.CellStyle = stile(format)
+                End If
+                s += 1
+            Next
+            z += 1
+        Next
+        Kopfteile(sheet.Header, Kopfzeile)
+        Kopfteile(sheet.Footer, Fußzeile)
+        Using datei As New IO.FileStream(Speicherort, IO.FileMode.Create)
+            book.Write(datei)
+        End Using
+        Try
+            Process.Start(Speicherort)
+        Catch
+            MsgBox("Die Excel-Datei wurde gespeichert unter:" & Chr(13) & Speicherort, MsgBoxStyle.Information, "Excel-Export")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts a header/footer text in Excel's code into its left, centre and right parts: &amp;L, &amp;C
+    ''' and &amp;R switch the part (text before any of them is centred), the other codes stay in the
+    ''' text. Line breaks, which the callers write as CR, are stored as Excel's LF.
+    ''' </summary>
+    Private Sub Kopfteile(ByVal hf As IHeaderFooter, ByVal text As String)
+        Dim teile() As String = {"", "", ""}
+        Dim teil As Integer = 1
+        text = Replace(Replace(If(text, ""), vbCrLf, vbLf), vbCr, vbLf)
+        Dim i As Integer = 0
+        While i < text.Length
+            Dim code As Integer = -1
+            If text(i) = "&"c AndAlso i + 1 < text.Length Then code = "LCR".IndexOf(text(i + 1))
+            If code >= 0 Then
+                teil = code
+                i += 2
+            Else
+                ' "&&" (a literal ampersand) and the other codes are copied as they are.
+                Dim n As Integer = If(text(i) = "&"c AndAlso i + 1 < text.Length, 2, 1)
+                teile(teil) &= text.Substring(i, n)
+                i += n
+            End If
+        End While
+        hf.Left = teile(0)
+        hf.Center = teile(1)
+        hf.Right = teile(2)
+    End Sub
+End Module
