@@ -230,7 +230,7 @@ Public Class AER_Abfrage
             GroupBox6.Enabled = True
         End If
     End Sub
-    Private Sub rb1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rb1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rb1.CheckedChanged
         EinAusblenden()
     End Sub
 
@@ -280,14 +280,14 @@ Public Class AER_Abfrage
     End Sub
 
 
-    Private Sub Barwertdatum_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Barwertdatum_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Barwertdatum.TextChanged
         ' Only text that parses as a date replaces mindate, so a half-typed date keeps the last
         ' valid value.
         If IsDate(Barwertdatum.Text) = True Then
             mindate = Barwertdatum.Text
         End If
     End Sub
-    Private Sub Vendwertdatum_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Vendwertdatum_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vendwertdatum.TextChanged
         ' Only text that parses as a date replaces maxdate, so a half-typed date keeps the last
         ' valid value.
         If IsDate(Vendwertdatum.Text) = True Then

@@ -240,7 +240,7 @@ Public Class BarwertRechner
 
     Private Sub Berechnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Berechnen.Click
         Try
-            Dim arf, fgeff As New C1.Win.C1FlexGrid.C1FlexGrid
+            Dim arf, fgeff2 As New C1.Win.C1FlexGrid.C1FlexGrid
             Dim zeile, a As Integer
             Dim zahlungskomplex As String
             Dim vorzeichen_positiv, vorzeichen_negativ As Boolean
@@ -317,7 +317,7 @@ Public Class BarwertRechner
                     hi1 = 3
                     method = "PangV2000"
                 End If
-                effzinsglobal(arf, CByte(hi1), fgeff, zeff, existiert)
+                effzinsglobal(arf, CByte(hi1), fgeff2, zeff, existiert)
             Else
                 existiert = False
             End If
@@ -343,6 +343,7 @@ Public Class BarwertRechner
             PDF_Export.Enabled = True
             ToolStripExcel.Enabled = True
             p.Enabled = True
+            DruckenToolStripMenuItem.Enabled = True
         Catch ex As Exception
             TTs.Text = "Fehler: " & ex.Message
         End Try
@@ -572,8 +573,6 @@ Public Class BarwertRechner
     Private Sub PDF_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDF_Export.Click
         Try
             docname = "Barwert - Abzinsung " & Programmname & "     " & Dateiname
-            ' When rb4 is checked, no PDF is written at all.
-            If AER_Abfrage.rb4.Checked = False Then
                 Fußzeile = ""
                 If Not Convert.ToString(fgVW.Item(14, 1)) = "" Then
                     Fußzeile = docname
@@ -628,7 +627,6 @@ Public Class BarwertRechner
                 Next
                 Dim pdf As New FlexPdfCreator(fgEff, Kopfzeile, Fußzeile, True)
                 pdf.Save(1)
-            End If
         Catch ex As Exception
             MsgBox("Fehler: " & ex.Message)
         End Try
@@ -701,6 +699,11 @@ Public Class BarwertRechner
         Catch ex As Exception
             MsgBox("Fehler: " & ex.Message)
         End Try
+    End Sub
+
+    Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
+        ' F1 triggers the HelpProvider set on the form.
+        My.Computer.Keyboard.SendKeys("{F1}", True)
     End Sub
 
     Private Sub p_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles p.Click

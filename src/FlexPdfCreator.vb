@@ -5,7 +5,7 @@ Imports PdfSharp.Pdf
 
 ''' <summary>
 ''' PDF export of the calculators' result grids ("Pdf-Export"): the grid as displayed (visible rows
-''' and columns with their heights, widths, formats and alignment, the fixed rows shaded) with the
+''' and columns with their heights, widths, formats and alignment, the fixed cells shaded) with the
 ''' header lines on top and the footer lines below on every page. The callers build header and
 ''' footer as lines separated by CR. A new page starts at every row whose UserData is "*" (the
 ''' callers mark every 40th row); where needed the table is scaled down so that it fits the page
@@ -41,14 +41,14 @@ Public Class FlexPdfCreator
     ''' <summary>
     ''' Asks for the file name and writes the PDF. Kopfzeilen: the callers pass 1 ("Mit Kopfzeile")
     ''' with the tables and 0 with the summaries, whose header row is hidden; it is the number of
-    ''' top rows (the table's header row) repeated on each following page. Returns False when the
-    ''' dialog is cancelled.
+    ''' top rows (the table's header row) repeated on each following page. Cancelling the dialog
+    ''' writes nothing.
     ''' </summary>
-    Public Function Save(ByVal Kopfzeilen As Integer) As Boolean
+    Public Sub Save(ByVal Kopfzeilen As Integer)
         Dim dlg As New SaveFileDialog()
         dlg.Filter = "PDF-Dateien (*.pdf)|*.pdf"
         dlg.DefaultExt = "pdf"
-        If dlg.ShowDialog() <> DialogResult.OK Then Return False
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim spalten As New List(Of Integer)
         For c As Integer = 0 To fg.Cols.Count - 1
@@ -71,12 +71,13 @@ Public Class FlexPdfCreator
         Dim rand As Double = 36
         Dim kopfSchrift As New XFont(fg.Font.Name, 10, XFontStyleEx.Bold)
         Dim fussSchrift As New XFont(fg.Font.Name, 8)
-        Dim probe As PdfPage = NeueSeite(doc)
-        Dim breite As Double = probe.Width.Point - 2 * rand
+        ' A4 in points.
+        Dim seitenBreite As Double = If(Quer, 842, 595)
+        Dim seitenHöhe As Double = If(Quer, 595, 842)
+        Dim breite As Double = seitenBreite - 2 * rand
         Dim kopfHöhe As Double = Kopf.Length * 13
         Dim fussHöhe As Double = Fuss.Length * 10
-        Dim höhe As Double = probe.Height.Point - 2 * rand - kopfHöhe - fussHöhe - 12
-        doc.Pages.Remove(probe)
+        Dim höhe As Double = seitenHöhe - 2 * rand - kopfHöhe - fussHöhe - 12
 
         ' Grid pixels (96 per inch) to points, shrunk to fit.
         Dim maß As Double = 0.75
@@ -90,7 +91,9 @@ Public Class FlexPdfCreator
         Dim fettSchrift As New XFont(fg.Font.Name, fg.Font.SizeInPoints * maß / 0.75 * 0.9, XFontStyleEx.Bold)
 
         For Each b In blöcke
-            Dim seite As PdfPage = NeueSeite(doc)
+            Dim seite As PdfPage = doc.AddPage()
+            seite.Width = PdfSharp.Drawing.XUnit.FromPoint(seitenBreite)
+            seite.Height = PdfSharp.Drawing.XUnit.FromPoint(seitenHöhe)
             Using gfx As XGraphics = XGraphics.FromPdfPage(seite)
                 Dim y As Double = rand
                 For Each z In Kopf
@@ -103,7 +106,7 @@ Public Class FlexPdfCreator
                     Dim h As Double = fg.Rows(r).Height * maß
                     For Each c In spalten
                         Dim zelle As New XRect(x, y, fg.Cols(c).Width * maß, h)
-                        If r < fg.Rows.Fixed Then gfx.DrawRectangle(XBrushes.LightGray, zelle)
+                        If r < fg.Rows.Fixed OrElse c < fg.Cols.Fixed Then gfx.DrawRectangle(XBrushes.LightGray, zelle)
                         gfx.DrawRectangle(New XPen(XColors.Gray, 0.5), zelle)
                         Dim ausrichtung As TextAlignEnum = If(r < fg.Rows.Fixed, fg.Rows(r).TextAlign, fg.Cols(c).TextAlign)
                         Dim wert As Object = fg(r, c)
@@ -116,7 +119,7 @@ Public Class FlexPdfCreator
                     Next
                     y += h
                 Next
-                y = seite.Height.Point - rand - fussHöhe
+                y = seitenHöhe - rand - fussHöhe
                 For Each z In Fuss
                     gfx.DrawString(z, fussSchrift, XBrushes.Black, New XRect(rand, y, breite, 10), XStringFormats.TopLeft)
                     y += 10
@@ -124,15 +127,7 @@ Public Class FlexPdfCreator
             End Using
         Next
         doc.Save(dlg.FileName)
-        Return True
-    End Function
-
-    Private Function NeueSeite(ByVal doc As PdfDocument) As PdfPage
-        Dim seite As PdfPage = doc.AddPage()
-        seite.Size = PdfSharp.PageSize.A4
-        If Quer Then seite.Orientation = PdfSharp.PageOrientation.Landscape
-        Return seite
-    End Function
+    End Sub
 
     ''' <summary>The cell text as the grid shows it: with the column's format, dates as short dates.</summary>
     Private Shared Function Anzeige(ByVal wert As Object, ByVal format As String) As String
@@ -167,11 +162,11 @@ Public Class FlexPdfCreator
         Public Function GetFont(ByVal faceName As String) As Byte() Implements IFontResolver.GetFont
             Dim fett As Boolean = faceName = "Fett"
             Dim windows As String = Environment.GetFolderPath(Environment.SpecialFolder.Fonts)
-            For Each datei In {IO.Path.Combine(windows, If(fett, "arialbd.ttf", "arial.ttf")),
+            For Each datei In {System.IO.Path.Combine(windows, If(fett, "arialbd.ttf", "arial.ttf")),
                                If(fett, "/usr/share/fonts/truetype/dejavu/DejaVuSans-Bold.ttf", "/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf")}
-                If windows <> "" AndAlso IO.File.Exists(datei) Then Return IO.File.ReadAllBytes(datei)
+                If System.IO.File.Exists(datei) Then Return System.IO.File.ReadAllBytes(datei)
             Next
-            Throw New IO.FileNotFoundException("Keine Schriftdatei für den PDF-Export gefunden.")
+            Throw New System.IO.FileNotFoundException("Keine Schriftdatei für den PDF-Export gefunden.")
         End Function
     End Class
 End Class

@@ -48,7 +48,7 @@ Public Class Inflation
             ' Notiz shares this handler, so the empty-to-0 step above is undone here to keep an
             ' empty note empty.
             If Notiz.Text = "0" Then Notiz.Text = ""
-            If CDbl(wertalt) <> CDbl(tb.Text) Then
+            If wertalt <> tb.Text Then
                 datenänderung = True
                 Ausblenden()
             End If

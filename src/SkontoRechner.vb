@@ -23,7 +23,7 @@ Public Class SkontoRechner
     Dim Abstand As Int32
     Dim effektivzins, hi1, hi2, hi3, hi4, hi5 As Double
 
-    Private Sub TextBox_Leave_Zahl(ByVal sender As Object, ByVal e As System.EventArgs) Handles Zins.Leave, T1.Leave, T2.Leave, Skonto.Leave, Betrag.Leave, Notiz.Leave
+    Private Sub TextBox_Leave_Zahl(ByVal sender As Object, ByVal e As System.EventArgs) Handles Zins.Leave, T1.Leave, T2.Leave, Skonto.Leave, Betrag.Leave
         Try
             tb = CType(sender, TextBox)
             ' An emptied field becomes 0 so that CDbl does not throw on "".
@@ -44,6 +44,8 @@ Public Class SkontoRechner
         Try
             tb = CType(sender, TextBox)
             If tb.Text = "" Then tb.Text = 0        'um Fehler zu vermeiden bei err. Löschung des Feldes
+            ' Notiz shares this handler: an empty note stays empty.
+            If Notiz.Text = "0" Then Notiz.Text = ""
             If wertalt <> tb.Text Then
                 datenänderung = True
                 Ausblenden()

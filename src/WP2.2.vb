@@ -252,8 +252,8 @@ Partial Public Class WP2
             Eingabedaten()
             SaveFileDialog1.Filter = "(*.RSE)|*.RSE"
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' The .RSE file is written in Excel format, whatever its extension.
-                EG.SaveGrid(SaveFileDialog1.FileName, FileFormatEnum.Excel, FileFlags.AsDisplayed)
+                ' The .RSE file is written as a binary grid, the format öffnen reads.
+                EG.SaveGrid(SaveFileDialog1.FileName, FileFormatEnum.Binary, FileFlags.AsDisplayed)
                 Dateiname = SaveFileDialog1.FileName
                 Me.Text = Modulname + Programmname + "     " + Dateiname
                 TTs.Text = Dateiname
@@ -287,7 +287,7 @@ Partial Public Class WP2
             If Dateiname <> "" Then
                 Eingabedaten()
                 SaveFileDialog1.FileName = Dateiname
-                EG.SaveGrid(SaveFileDialog1.FileName, FileFormatEnum.Excel, FileFlags.AsDisplayed)
+                EG.SaveGrid(SaveFileDialog1.FileName, FileFormatEnum.Binary, FileFlags.AsDisplayed)
                 datenänderung = False
 
                 Dim verzeichnis As String, _

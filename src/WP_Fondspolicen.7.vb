@@ -51,21 +51,21 @@ Partial Public Class WP_Fondspolicen
                 Kopfzeile = Kopfzeile + vbCr + fgVW(19, 1)
             End If
 
-            ' Any index outside 0–4, including -1 with nothing selected, exports nothing and shows
-            ' no message.
-            If Combo5.SelectedIndex = 0 Then
+            ' As in ergebnisdarstellung, 0 exports fg, 1 fgJ, 2 fgEffzins and 3 fgG (this Combo5 has
+            ' no "Detail"); fgK is no view of its own, so its branch is only for -1.
+            If Combo5.SelectedIndex = -1 Then
                 fgK.Cols(1).DataType = GetType(DateTime)
                 Call Excel_Export(fgK, Excel_Speicherort, True)
-            ElseIf Combo5.SelectedIndex = 1 Then
+            ElseIf Combo5.SelectedIndex = 0 Then
                 fg.Cols(1).DataType = GetType(DateTime)
                 Call Excel_Export(fg, Excel_Speicherort, True)
-            ElseIf Combo5.SelectedIndex = 2 Then
+            ElseIf Combo5.SelectedIndex = 1 Then
                 Call Excel_Export(fgJ, Excel_Speicherort, True)
                 fgJ.Select(0, 0, 0, 0)
-            ElseIf Combo5.SelectedIndex = 3 Then
+            ElseIf Combo5.SelectedIndex = 2 Then
                 fgEffzins.Cols(1).DataType = GetType(DateTime)
                 Call Excel_Export(fgEffzins, Excel_Speicherort, True)
-            ElseIf Combo5.SelectedIndex = 4 Then
+            ElseIf Combo5.SelectedIndex = 3 Then
                 ' fgG holds its dates in rows rather than columns, so rows 2, 3 and 9 are typed as
                 ' DateTime to export them as dates.
                 fgG.Rows(2).DataType = GetType(DateTime)

@@ -4,8 +4,9 @@ Partial Public Class WP_Fondspolicen
     Inherits System.Windows.Forms.Form
 #Region "Daten exportieren"
     ''' <summary>
-    ''' Exports the grid chosen in Combo5 as a PDF: index 0 fgK, 1 fg, 2 fgJ, 3 fgEffzins, 4 fgG.
-    ''' Any other index does nothing. Header and footer come from row 1 of fgVW.
+    ''' Exports the grid chosen in Combo5 as a PDF, as ergebnisdarstellung shows it: index 0 fg,
+    ''' 1 fgJ, 2 fgEffzins, 3 fgG; fgK is no view of its own, so its branch is only for -1.
+    ''' Header and footer come from row 1 of fgVW.
     ''' </summary>
     Private Sub PDF_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDF_Export.Click
 
@@ -14,7 +15,7 @@ Partial Public Class WP_Fondspolicen
             docname = Modulname + Programmname + "     " + Dateiname
             ' All five branches build the header and footer with the same steps, so a change to
             ' one of them has to be made in all five.
-            If Combo5.SelectedIndex = 0 Then
+            If Combo5.SelectedIndex = -1 Then
                 Fußzeile = ""
                 ' In fgVW, one column decides whether a line is added and another column supplies
                 ' the text. Column 14 adds docname, 15 adds column 2 and 13 adds column 11. Column
@@ -101,7 +102,7 @@ Partial Public Class WP_Fondspolicen
                 Dim exporter1 As New FlexPdfCreator(fgK, Kopfzeile, Fußzeile, True)
                 exporter1.Save(1)
 
-            ElseIf Combo5.SelectedIndex = 1 Then
+            ElseIf Combo5.SelectedIndex = 0 Then
                 Fußzeile = ""
                 If Convert.ToString(fgVW(14, 1)) <> "" Then
                     Fußzeile = docname
@@ -165,7 +166,7 @@ Partial Public Class WP_Fondspolicen
                 Dim exporter As New FlexPdfCreator(fg, Kopfzeile, Fußzeile, True)
                 exporter.Save(1)
 
-            ElseIf Combo5.SelectedIndex = 2 Then
+            ElseIf Combo5.SelectedIndex = 1 Then
                 Fußzeile = ""
                 If Convert.ToString(fgVW(14, 1)) <> "" Then
                     Fußzeile = docname
@@ -227,7 +228,7 @@ Partial Public Class WP_Fondspolicen
                 Next
                 Dim exporter2 As New FlexPdfCreator(fgJ, Kopfzeile, Fußzeile, True)
                 exporter2.Save(1)
-            ElseIf Combo5.SelectedIndex = 3 Then
+            ElseIf Combo5.SelectedIndex = 2 Then
                 Fußzeile = ""
                 If Convert.ToString(fgVW(14, 1)) <> "" Then
                     Fußzeile = docname
@@ -295,7 +296,7 @@ Partial Public Class WP_Fondspolicen
                 Dim exporter As New FlexPdfCreator(fgEffzins, Kopfzeile, Fußzeile, True)
                 exporter.Save(1)
 
-            ElseIf Combo5.SelectedIndex = 4 Then
+            ElseIf Combo5.SelectedIndex = 3 Then
                 Fußzeile = ""
                 If Convert.ToString(fgVW(14, 1)) <> "" Then
                     Fußzeile = docname

@@ -353,9 +353,9 @@ Partial Public Class WP_Fondspolicen
 
             Dim pd As Printing.PrintDocument
             Dim pps As Printing.PageSettings
-            ' The index chooses which result grid is printed: 0 fgK, 1 fg, 2 fgJ, 3 fgEffzins, 4
-            ' fgG. Any other index prints nothing.
-            Select Case Combo5.SelectedIndex
+            ' This Combo5 has no "Detail", so its index is shifted onto the cases: 0 fg, 1 fgJ,
+            ' 2 fgEffzins, 3 fgG, as ergebnisdarstellung shows them; fgK (case 0) only for -1.
+            Select Case Combo5.SelectedIndex + 1
                 Case 0
                     Dim Pre As System.Windows.Forms.Form = fgK.PrintParameters.PrintPreviewDialog
                     Pre.Text = Modulname & Programmname & "     " & Dateiname

@@ -1,8 +1,9 @@
 ' Stand-in for ComponentOne's FlexGrid control, written for this program from its callers.
 ' This part saves and loads the grid: Binary (an own typed format), TextComma (ANSI, quoted
-' fields, fixed cells left out) and Excel (through NPOI). LoadGrid tells the format from the
-' file's content, so a file loads whatever format is named. The flags don't change which cell
-' goes where. Rows.Count and Cols.Count come back from the file.
+' fields, fixed cells left out, read back as text or as the cell's DataType) and Excel (through
+' NPOI). LoadGrid tells the format from the file's content, so a file loads whatever format is
+' named. The flags don't change which cell goes where. Rows.Count and Cols.Count come back from
+' the file.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -181,22 +182,11 @@ Namespace C1.Win.C1FlexGrid
             For k = 0 To lines.Count - 1
                 For j = 0 To lines(k).Count - 1
                     Dim r = fr + k, c = fc + j
-                    Dim t = CellType(r, c)
-                    _data(r)(c) = If(t Is Nothing, GuessValue(lines(k)(j)), ConvertValue(lines(k)(j), t))
+                    _data(r)(c) = ConvertValue(If(lines(k)(j).Length = 0, Nothing, lines(k)(j)), CellType(r, c))
                 Next
             Next
         End Sub
 
-        ''' <summary>Gives text read back from a file its type again: Boolean, number or date.</summary>
-        Private Shared Function GuessValue(s As String) As Object
-            If s.Length = 0 Then Return Nothing
-            Dim culture = CultureInfo.CurrentCulture
-            Dim b As Boolean, x As Double, d As Date
-            If Boolean.TryParse(s, b) Then Return b
-            If Double.TryParse(s, NumberStyles.Float, culture, x) Then Return x
-            If Date.TryParseExact(s, {"d", "G", "g"}, culture, DateTimeStyles.None, d) Then Return d
-            Return s
-        End Function
 #End Region
 
 #Region "Excel"

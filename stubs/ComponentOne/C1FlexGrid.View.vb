@@ -26,8 +26,14 @@ Namespace C1.Win.C1FlexGrid
             BackColor = SystemColors.Window
             _vScroll = New VScrollBar() With {.Visible = False, .TabStop = False}
             _hScroll = New HScrollBar() With {.Visible = False, .TabStop = False}
-            AddHandler _vScroll.ValueChanged, Sub() _topRow = _rows.Fixed + _vScroll.Value : Invalidate()
-            AddHandler _hScroll.ValueChanged, Sub() _leftCol = _cols.Fixed + _hScroll.Value : Invalidate()
+            AddHandler _vScroll.ValueChanged, Sub()
+                                                  _topRow = _rows.Fixed + _vScroll.Value
+                                                  Invalidate()
+                                              End Sub
+            AddHandler _hScroll.ValueChanged, Sub()
+                                                  _leftCol = _cols.Fixed + _hScroll.Value
+                                                  Invalidate()
+                                              End Sub
             Controls.Add(_vScroll)
             Controls.Add(_hScroll)
             _topRow = _rows.Fixed : _leftCol = _cols.Fixed
@@ -281,31 +287,35 @@ Namespace C1.Win.C1FlexGrid
                 g.FillRectangle(b, rect)
             End Using
             g.DrawRectangle(If(isFixed, SystemPens.ControlDark, SystemPens.ControlLight), rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
-            Dim inner = Rectangle.Inflate(rect, -2, 0)
+            Dim inner As RectangleF = Rectangle.Inflate(rect, -2, 0)
             If editing Then
-                Dim flagsEdit = TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPadding
-                TextRenderer.DrawText(g, _editText, Font, inner, SystemColors.WindowText, flagsEdit)
-                Dim caretX = inner.X + If(_editCaret = 0, 0, TextRenderer.MeasureText(g, _editText.Substring(0, _editCaret), Font, inner.Size, flagsEdit).Width)
-                g.DrawLine(SystemPens.WindowText, caretX, rect.Y + 2, caretX, rect.Bottom - 3)
+                Using sf As New StringFormat(StringFormat.GenericTypographic)
+                    sf.LineAlignment = StringAlignment.Center
+                    sf.FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.MeasureTrailingSpaces
+                    g.DrawString(_editText, Font, SystemBrushes.WindowText, inner, sf)
+                    Dim caretX = inner.X + If(_editCaret = 0, 0, g.MeasureString(_editText.Substring(0, _editCaret), Font, New PointF(0, 0), sf).Width)
+                    g.DrawLine(SystemPens.WindowText, caretX, rect.Y + 2, caretX, rect.Bottom - 3)
+                End Using
                 g.DrawRectangle(SystemPens.Highlight, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
                 Return
             End If
             If text.Length = 0 Then Return
-            Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.EndEllipsis
-            Select Case AlignmentOf(row, col)
-                Case TextAlignEnum.CenterCenter : flags = flags Or TextFormatFlags.HorizontalCenter
-                Case TextAlignEnum.RightCenter : flags = flags Or TextFormatFlags.Right
-                Case TextAlignEnum.LeftCenter : flags = flags Or TextFormatFlags.Left
-                Case Else
-                    Dim v = _data(row)(col)
-                    flags = flags Or If(v IsNot Nothing AndAlso Not isFixed AndAlso (IsNumber(v) OrElse TypeOf v Is Date), TextFormatFlags.Right, TextFormatFlags.Left)
-            End Select
-            If (style IsNot Nothing AndAlso style.WordWrap) OrElse _styles.Normal.WordWrap Then
-                flags = flags Or TextFormatFlags.WordBreak
-            Else
-                flags = flags Or TextFormatFlags.SingleLine
-            End If
-            TextRenderer.DrawText(g, text, Font, inner, fore, flags)
+            Using sf As New StringFormat()
+                sf.LineAlignment = StringAlignment.Center
+                sf.Trimming = StringTrimming.EllipsisCharacter
+                Select Case AlignmentOf(row, col)
+                    Case TextAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center
+                    Case TextAlignEnum.RightCenter : sf.Alignment = StringAlignment.Far
+                    Case TextAlignEnum.LeftCenter : sf.Alignment = StringAlignment.Near
+                    Case Else
+                        Dim v = _data(row)(col)
+                        sf.Alignment = If(v IsNot Nothing AndAlso Not isFixed AndAlso (IsNumber(v) OrElse TypeOf v Is Date), StringAlignment.Far, StringAlignment.Near)
+                End Select
+                If Not ((style IsNot Nothing AndAlso style.WordWrap) OrElse _styles.Normal.WordWrap) Then sf.FormatFlags = StringFormatFlags.NoWrap
+                Using b As New SolidBrush(fore)
+                    g.DrawString(text, Font, b, inner, sf)
+                End Using
+            End Using
         End Sub
 
         Private Function AlignmentOf(row As Integer, col As Integer) As TextAlignEnum
@@ -337,8 +347,7 @@ Namespace C1.Win.C1FlexGrid
             If CanFocus AndAlso Not Focused Then Focus()
             Dim r, c As Integer
             If e.Button = MouseButtons.Left AndAlso HitTest(e.Location, r, c) AndAlso r >= _rows.Fixed AndAlso c >= _cols.Fixed Then
-                Row = r : Col = c
-                Select
+                [Select](r, c, r, c)
             End If
             MyBase.OnMouseDown(e)
         End Sub
@@ -361,8 +370,8 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Protected Overrides Sub OnLostFocus(e As EventArgs)
-            MyBase.OnLostFocus(e)
             FinishEdit()
+            MyBase.OnLostFocus(e)
             Invalidate()
         End Sub
 

@@ -66,7 +66,7 @@ Namespace C1.Win.C1Input
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
-        Public Overridable Property DataType As Type
+        Public Property DataType As Type
         Public ReadOnly Property DisplayFormat As New FormatInfo()
         Public ReadOnly Property EditFormat As New FormatInfo()
         Public ReadOnly Property ErrorInfo As New ErrorInfo()

@@ -145,7 +145,7 @@ Namespace C1.Win.C1FlexGrid
     ''' <summary>A block of cells of one grid; Style and Data apply to every cell in it.</summary>
     Public Class CellRange
         Private ReadOnly _grid As C1FlexGrid
-        Public ReadOnly r1, c1, r2, c2 As Integer
+        Private ReadOnly r1, c1, r2, c2 As Integer
 
         Friend Sub New(grid As C1FlexGrid, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer)
             _grid = grid
@@ -316,7 +316,7 @@ Namespace C1.Win.C1FlexGrid
                 _fixed = Math.Max(0, value) : _grid.LayoutChanged()
             End Set
         End Property
-        Public Property DefaultSize As Integer
+        Friend Property DefaultSize As Integer
             Get
                 Return _defaultSize
             End Get

@@ -1,0 +1,59 @@
+Imports C1.Win.C1FlexGrid
+Imports NPOI.HSSF.UserModel
+
+Public Class ExportTests
+
+    Private Shared Function Gitter() As C1FlexGrid
+        Dim fg As New C1FlexGrid
+        fg.Cols.Count = 3
+        fg.Rows.Count = 3
+        fg.Cols(0).Width = 0
+        fg(0, 1) = "Datum" : fg(0, 2) = "Betrag"
+        fg(1, 1) = "02.01.2024" : fg(1, 2) = 1234.5
+        fg(2, 1) = "03.01.2024" : fg(2, 2) = 99
+        fg.Cols(2).Format = "##,##0.00"
+        ' As the callers do: the date column is typed just before the export.
+        fg.Cols(1).DataType = GetType(Date)
+        Return fg
+    End Function
+
+    <Fact>
+    Public Sub ExcelExport_schreibtWerteKopfUndFußzeile()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "ExportTests.xls")
+        UI.Lauf(Sub()
+                    Kopfzeile = "&L&LÜberschrift" & vbCr & "Anwender"
+                    Fußzeile = "&LGeldanlagen" & vbCr & "&D&RSeite: &P/&N"
+                    Excel_Export(Gitter(), datei, True)
+                End Sub)
+        Using f = IO.File.OpenRead(datei)
+            Dim blatt = New HSSFWorkbook(f).GetSheetAt(0)
+            Assert.Equal("Datum", blatt.GetRow(0).GetCell(0).StringCellValue)
+            Assert.Equal(New Date(2024, 1, 2), blatt.GetRow(1).GetCell(0).DateCellValue.Value)
+            Assert.Equal(1234.5, blatt.GetRow(1).GetCell(1).NumericCellValue)
+            Assert.Equal("##,##0.00", blatt.GetRow(1).GetCell(1).CellStyle.GetDataFormatString())
+            Assert.Equal("Überschrift" & vbLf & "Anwender", blatt.Header.Left)
+            Assert.Equal("Seite: &P/&N", blatt.Footer.Right)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PdfExport_schreibtTabelleMitKopfzeile()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "ExportTests.pdf")
+        IO.File.Delete(datei)
+        UI.Lauf(Sub()
+                    ' Mono's file dialog: type the file name and press Save.
+                    UI.Dialoge(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)) =
+                        Sub(f)
+                            f.Controls.OfType(Of ComboBox)().First(Function(k) k.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
+                            f.AcceptButton.PerformClick()
+                        End Sub
+                    Dim pdf As New FlexPdfCreator(Gitter(), "Überschrift" & vbCr & "Anwender", "Geldanlagen", True)
+                    pdf.Save(1)
+                End Sub)
+        Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Assert.Contains("Anwender", text)
+        Assert.Contains("1.234,50", text)
+    End Sub
+End Class
