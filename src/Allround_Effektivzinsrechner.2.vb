@@ -458,16 +458,15 @@ Partial Public Class Allround_Effektivzinsrechner
 #End Region
 
 #Region "leeren"
-    Private Sub leeren()
+    Private Sub leeren(Optional ByVal Projekt As Boolean = True)
         Try
 
             ' Defaults match the leave-handler rules: 0 for Betrag and Delta fields, 1 for
-            ' Ratzahl, Abstand and Stufen.
+            ' Ratzahl, Abstand and Stufen. With Projekt False (after a series is added, changed or
+            ' deleted) only the input fields are reset: file name and unsaved state stay.
             ausblenden()
-            Me.Text = "Allround Effektivzins-/Kapitalrechner " & Programmname
             check2.Visible = False
-            datenänderung = False
-            Dateiname = ""
+            If Projekt Then Me.Text = "Allround Effektivzins-/Kapitalrechner " & Programmname : datenänderung = False : Dateiname = ""
             Begdatum.Value = Today
             Betrag.Value = 0
             Beschreibung.Value = ""

@@ -256,7 +256,9 @@ Partial Public Class Allround_Effektivzinsrechner
             End If
 
             Vorschau()
-            leeren()
+            leeren(False)
+            ' The new or changed series is not saved yet, also when no field's Leave noticed a change.
+            datenänderung = True
             sortiergrid(fg, 1)
             GroupBox4.Visible = True
             ' Edit mode always ends after Button2, whether a row was added or changed.
@@ -351,7 +353,7 @@ Partial Public Class Allround_Effektivzinsrechner
             Else
                 Bew_Bearbeiten = False
                 Button5.Enabled = False
-                leeren()
+                leeren(False)
                 Button2.Text = "Hinzufügen"
 
 

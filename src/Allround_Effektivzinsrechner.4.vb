@@ -80,7 +80,9 @@ Partial Public Class Allround_Effektivzinsrechner
 				fg(merkzeile, j) = ""
 			Next j
 			Module2.sortiergrid(fg, 1)
-			Call leeren()
+			Call leeren(False)
+			' Edit mode ends with the row, or the next Button2 click would overwrite the series sorted into merkzeile.
+			Bew_Bearbeiten = False : Button2.Text = "Hinzufügen"
 			datenänderung = True
 		Catch ex As Exception
 			TTs.Text = "Fehler: " & ex.Message

@@ -22,7 +22,7 @@ Partial Public Class Allround_Effektivzinsrechner
 
             ' An empty first date cell means the schedule holds no payments.
             If IsDate(fg(1, 1)) = False Then
-                MsgBox("Es existieren keine Zahlungen für das Projekt: Die Tabelle ´Zahlungsreihen´ ist leer." & vbCr & "Eine Berechnung ist daher nicht möglich.", , "Berechnen") : Exit Sub
+                MsgBox("Es existieren keine Zahlungen für das Projekt: Die Tabelle ´Zahlungsreihen´ ist leer." & vbCr & "Eine Berechnung ist daher nicht möglich.", , "Berechnen") : rechnen = False : Exit Sub
             End If
             ' maxdate is taken from column 14. The scan stops at the first row whose column 14 is
             ' not a date.
@@ -32,8 +32,9 @@ Partial Public Class Allround_Effektivzinsrechner
                 If CDate(fg(i, 14)) > maxdate Then maxdate = CDate(fg(i, 14))
             Next i
 
-            ' The calculation is cancelled when abbrech is set after the dialog.
-            AER_Abfrage.ShowDialog() : If abbrech = True Then Exit Sub
+            ' The calculation is cancelled when abbrech is set after the dialog. rechnen is reset as on
+            ' every other exit, or ausblenden would stop hiding the results after later edits.
+            AER_Abfrage.ShowDialog() : If abbrech = True Then rechnen = False : Exit Sub
             rechnen = True : i1 = 1 : w = AER_Abfrage.Combo1.SelectedIndex
             ' The style named "red" has a yellow background. It marks the final result cell.
             Dim cr4 As C1.Win.C1FlexGrid.CellStyle = fgEff.Styles.Add("red") : cr4.BackColor = Color.Yellow : i1 = 1
@@ -159,6 +160,8 @@ Partial Public Class Allround_Effektivzinsrechner
                         fgEff.Rows(0).TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter : fgEff.Cols(0).Width = 0 : fgEff.Cols(1).Width = 60 : fgEff.Cols(2).Width = 120
                         fgEff.Cols(3).Width = 60 : fgEff.Cols(4).Width = 60 : fgEff.Cols(5).Width = 120 : fgEff.Width = 445
                         fgEff(0, 1) = "Zins" : fgEff(0, 2) = "Amortisationsdatum" : fgEff(0, 3) = "Jahre" : fgEff(0, 4) = "Tage" : fgEff(0, 5) = "Bemerkung"
+                        ' Number formats left on these columns by an earlier table would turn the dates into "##,##0.00".
+                        fgEff.Cols(2).Format = "" : fgEff.Cols(3).Format = "" : fgEff.Cols(4).Format = ""
                         ' j runs from -5 to 5, so 11 rates fill rows 1 to 11, centred on the
                         ' entered rate in row 6. For example, rate 5 with step 0.5 gives 2.5 to
                         ' 7.5.

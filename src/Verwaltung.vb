@@ -20,8 +20,8 @@ Public Class Verwaltung
         FußAnwender.Checked = Convert.ToString(fgVW(15, 1)) <> ""
         FußZusatz.Checked = Convert.ToString(fgVW(13, 1)) <> ""
         Fuß.Text = Convert.ToString(fgVW(16, 1))
-        ' Empty cells show the values the calculators fall back to: method 3, method 0, 10 %,
-        ' long tool tips.
+        ' Empty cells show the choices the calculators fall back to (methods 3 and 0, long tool
+        ' tips); an empty rate stays empty and means 10 %.
         If Convert.ToString(fgVW(1, 1)) <> "" Then Combo1.SelectedIndex = CByte(fgVW(1, 1)) Else Combo1.SelectedIndex = 3
         If Convert.ToString(fgVW(20, 1)) <> "" Then combo4.SelectedIndex = CByte(fgVW(20, 1)) Else combo4.SelectedIndex = 0
         Zins.Text = Convert.ToString(fgVW(21, 1))

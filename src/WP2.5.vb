@@ -157,7 +157,7 @@ Partial Public Class WP2
 
                     j = j + 1
                     fgG(j, 1) = "Anlage-Ende"
-                    fgG(j, 2) = Einmaldatum.Text
+                    fgG(j, 2) = Enddatum.Text
                     j = j + 1
                     fgG(j, 1) = "Effektivzins"
                     fgG(j, 2) = effektivzins & " %"

@@ -207,7 +207,7 @@ Partial Public Class WP_Fondspolicen
                     End If
                     j += 1
                     fgG.Item(j, 1) = "Anlage-Ende"
-                    fgG.Item(j, 2) = Einmaldatum.Text
+                    fgG.Item(j, 2) = Enddatum.Text
                     j += 1
                     fgG.Item(j, 1) = "Effektivzins"
                     ' Shows the value from the last effective-interest calculation. Until one has

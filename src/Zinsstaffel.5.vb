@@ -1,5 +1,94 @@
+Imports C1.Win.C1FlexGrid
+
 Partial Public Class Zinsstaffel
     Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Builds the account in fgErg (rows: Kennung 0 conditions from fgZins, 1 payments from fg, 2
+    ''' interest dates from Combo4 / fgVerr up to "Berechnen bis"), runs Kontoverwaltung's engine,
+    ''' copies its balance (column 24) into column 21 where ergebnisdarstellung shows it, and
+    ''' fills the result boxes.
+    ''' </summary>
+    Private Sub Berechnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Berechnen.Click
+        Dim n2 As Integer, Ende As Date, ein, aus, geb, gz, kz As Double
+        Try
+            Call datcheck3()
+            If datok = False Then Exit Sub
+            Zinsstaffel_Abfrage.ShowDialog() : If abbrech = True Then Exit Sub
+            rechnen = True : Ende = CDate(Zinsstaffel_Abfrage.Kontoschluss_Datum.Value)
+            fgErg.Clear() : fgErg.Rows.Count = 1 : fgErg.Cols.Count = 29 : fgErg.Cols(1).DataType = GetType(DateTime)
+
+            '****** Zinskonditionen (Kennung 0)
+            For i = 1 To fgZins.Rows.Count - 1
+                If IsDate(fgZins(i, 1)) = False Then Exit For
+                If CDate(fgZins(i, 1)) <= Ende Then
+                    z = fgErg.Rows.Count
+                    Zinsterminreihe(fgErg, CDate(fgZins(i, 1)), "Zinskonditionen", -1, CStr(fgZins(i, 1)), z, 0)
+                    fgErg(z, 9) = CDbl(fgZins(i, 2)) : fgErg(z, 10) = CDbl(fgZins(i, 3)) : fgErg(z, 11) = CDbl(fgZins(i, 4)) : fgErg(z, 12) = CDbl(fgZins(i, 5)) : fgErg(z, 13) = CDbl(fgZins(i, 6)) : fgErg(z, 14) = CDbl(fgZins(i, 7))
+                    If fgZins(i, 8) = True Then fgErg(z, 15) = 1 Else fgErg(z, 15) = 0
+                    fgErg(z, 25) = combo7.SelectedIndex : fgErg(z, 26) = combo7.SelectedIndex : fgErg(z, 27) = 1
+                End If
+            Next i
+
+            '****** Zahlungsreihen (Kennung 1), "keine Zahlung" nur auf dem Konto
+            For i = 1 To fg.Rows.Count - 1
+                If IsDate(fg(i, 1)) = False Then Exit For
+                If fg(i, 8) = True Then n2 = CInt(fg(i, 10)) Else n2 = 1
+                If fg(i, 13) = True Then ultimo = 1 Else ultimo = 0
+                Call Zahlungsreihe(fgErg, CDate(fg(i, 1)), CDbl(fg(i, 2)), CStr(fg(i, 3)), CStr(fg(i, 4)), CInt(fg(i, 5)), CInt(fg(i, 6) + 1), n2, CSng(fg(i, 12)), CSng(fg(i, 11)), 100000000000000000, -1000000000000, CStr(Ende), ultimo, CBool(fg(i, 15)), fgErg.Rows.Count, 1, 1, 0)
+            Next i
+
+            '****** Zinstermine (Kennung 2); "sonstige Termine" aus fgVerr in jedem Jahr
+            Zinsterminreihe(fgErg, CDate(fg(1, 1)), "Zinsverrechnung", Combo4.SelectedIndex, CStr(Ende), fgErg.Rows.Count, 2)
+            If Combo4.SelectedIndex = 7 Then
+                For j = Year(fg(1, 1)) To Year(Ende)
+                    For i = 1 To fgVerr.Rows.Count - 1
+                        If fgVerr(i, 1) <> "" AndAlso CDate(fgVerr(i, 1) & j) >= CDate(fg(1, 1)) AndAlso CDate(fgVerr(i, 1) & j) < Ende Then Zinsterminreihe(fgErg, CDate(fg(1, 1)), "Zinsverrechnung", -1, fgVerr(i, 1) & j, fgErg.Rows.Count, 2)
+                    Next i
+                Next j
+            End If
+
+            fgErg.Cols(1).Sort = SortFlags.Ascending : fgErg.Cols(5).Sort = SortFlags.Ascending : fgErg.Sort(SortFlags.UseColSort, 1, 5)
+            zinsstaffelrechnen_Konto(fgErg, Nothing, False)
+
+            fgErg(0, 21) = "Kontostand"
+            For i = 1 To fgErg.Rows.Count - 1
+                fgErg(i, 21) = fgErg(i, 24)
+                If fgErg(i, 5) = 1 Then
+                    If fgErg(i, 4) > 0 Then ein += fgErg(i, 4) Else aus += fgErg(i, 4)
+                    geb += fgErg(i, 3) - fgErg(i, 4)
+                End If
+                If fgErg(i, 18) > 0 Then gz += fgErg(i, 18) Else kz += fgErg(i, 18)
+            Next i
+            Einzahlungen.Value = ein : Auszahlungen.Value = aus : Bankgeb.Value = geb : Guthabzinsen.Value = gz : Kreditzinsen.Value = kz : Endsaldo.Value = fgErg(fgErg.Rows.Count - 1, 24)
+
+            TabA.SelectedIndex = 0 : rechnen = False : Call einblenden()
+            If Combo8.SelectedIndex < 0 Then Combo8.SelectedIndex = 0
+            Combo6_SelectedIndexChanged(sender, e)
+        Catch ex As Exception
+            rechnen = False : MsgBox("Fehler: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub Combo8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo8.SelectedIndexChanged
+        ergebnisdarstellung()
+    End Sub
+
+    ''' <summary>
+    ''' The effective rate of the account's payments (column 4, the last row closes the account) by
+    ''' the method chosen in Combo6, then the view again.
+    ''' </summary>
+    Private Sub Combo6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo6.SelectedIndexChanged
+        Try
+            If GroupBoxE.Visible = False Then Exit Sub
+            fgEff.Clear()
+            effzinsglobal(fgErg, Combo6.SelectedIndex, fgEff, effzins, existiert)
+            If existiert = True Then Erg_.Value = Format(effzins, "###,#0.0000") + " %" Else Erg_.Value = ""
+            ergebnisdarstellung()
+        Catch ex As Exception
+            MsgBox("Fehler: " & ex.Message)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Arranges the result view picked in Combo8. Grids not in use are moved to 10000,10000 rather

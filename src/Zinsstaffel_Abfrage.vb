@@ -12,6 +12,7 @@ Public Class Zinsstaffel_Abfrage
 
     Private Sub Zinsstaffel_Abfrage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.KeyPreview = True
+        abbrech = False
         ' Keeps a date set before showing; only empty or unparsable text becomes today.
         If Not IsDate(Me.Kontoschluss_Datum.Text) Then Kontoschluss_Datum.Value = Today()
     End Sub

@@ -4,13 +4,12 @@
 ''' </summary>
 Public Class InflationSkontoTests
 
-    ''' <summary>The next file dialog gets this name and OK.</summary>
+    ''' <summary>Mono's next file dialog: type the file name and press its button.</summary>
     Private Shared Sub Dateiwahl(ByVal name As String)
         UI.Dialoge(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)) =
             Sub(d)
-                Dim fd = CType(d.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d), FileDialog)
-                fd.FileName = name
-                d.DialogResult = DialogResult.OK
+                d.Controls.OfType(Of ComboBox)().First(Function(k) k.DropDownStyle = ComboBoxStyle.DropDown).Text = name
+                d.AcceptButton.PerformClick()
             End Sub
     End Sub
 
@@ -60,6 +59,7 @@ Public Class InflationSkontoTests
 
     <Fact> Public Sub Inflation_speichern_und_öffnen()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "InflationTest.IRB")
+        IO.File.Delete(datei)
         UI.Lauf(Sub()
                     Using f As New Inflation
                         f.Show()
@@ -153,6 +153,7 @@ Public Class InflationSkontoTests
 
     <Fact> Public Sub Skonto_speichern_und_öffnen()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "SkontoTest.ifr")
+        IO.File.Delete(datei)
         UI.Lauf(Sub()
                     Using f As New SkontoRechner
                         f.Show()

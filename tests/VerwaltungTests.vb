@@ -32,6 +32,12 @@ Public Class VerwaltungTests
                     Dim t As New C1FlexGrid
                     t.LoadGrid(dateiVerwaltung_Steuern, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                     Assert.Equal(26.375, CDbl(t(2, 5)))
+                    Using b As New Barwert_Abfrage
+                        b.Show()
+                        Assert.Equal(7.5, CDbl(b.Barzins.Value))
+                    End Using
+                    ' Leaves fgVW at the shipped defaults for the other tests.
+                    Datenordner()
                 End Sub)
     End Sub
 

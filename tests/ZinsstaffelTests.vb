@@ -1,0 +1,110 @@
+''' <summary>
+''' The Zinsstaffelrechner through its own buttons: an account of 10.000 € on 01.01.2024 and six
+''' withdrawals of 500 € from 01.02.2024, 2 % credit and 8 % debit interest, posted quarterly,
+''' 30/360, up to 31.12.2024. The expected figures come from an independent python3 calculation
+''' (exact fractions, German 30/360 days, each quarter's interest rounded to cents and credited):
+''' interest 47,00 / 40,32 / 35,46 / 35,61, final balance 7.158,39, effective rate by PAngV(2000)
+''' 2,0169 %.
+''' </summary>
+Public Class ZinsstaffelTests
+
+    Private Shared ReadOnly Zinsen() As Double = {47.0, 40.32, 35.46, 35.61}
+
+    Private Shared Sub Konto(ByVal f As Zinsstaffel)
+        f.Show()
+        Zahlung(f, #1/1/2024#, 10000, 1)
+        Zahlung(f, #2/1/2024#, -500, 6)
+        f.TabA.SelectedIndex = 1
+        f.Gültigkeits_Datum.Value = #1/1/2024# : f.Guthaben_Zins1.Value = 2 : f.Kredit_Zins1.Value = 8
+        f.Button3.PerformClick()
+        f.Combo4.SelectedIndex = 2 : f.combo7.SelectedIndex = 0
+        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Kontoschluss_Datum.Value = #12/31/2024#
+    End Sub
+
+    Private Shared Sub Zahlung(ByVal f As Zinsstaffel, ByVal datum As Date, ByVal betrag As Double, ByVal anzahl As Integer)
+        f.Begdatum.Value = datum : f.Betrag.Value = betrag : f.Ratzahl.Value = anzahl : f.Abstand.Value = 1 : f.Combo5.SelectedIndex = 0
+        f.Button2.PerformClick()
+    End Sub
+
+    ''' <summary>Mono's next file dialog: type the file name and press its button.</summary>
+    Private Shared Sub Dateiwahl(ByVal name As String)
+        UI.Dialoge(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)) =
+            Sub(d)
+                d.Controls.OfType(Of ComboBox)().First(Function(k) k.DropDownStyle = ComboBoxStyle.DropDown).Text = name
+                d.AcceptButton.PerformClick()
+            End Sub
+    End Sub
+
+    <Fact> Public Sub Berechnen_Zinsen_Endsaldo_Effektivzins()
+        UI.Lauf(Sub()
+                    Using f As New Zinsstaffel
+                        Konto(f)
+                        f.Combo6.SelectedIndex = 0
+                        ' Abbrechen in "Berechnen bis" stops this run only.
+                        Dim bis = UI.Dialoge(GetType(Zinsstaffel_Abfrage))
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Abbrechen.PerformClick()
+                        f.Berechnen.PerformClick()
+                        Assert.False(f.GroupBoxE.Visible)
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = bis
+                        f.Berechnen.PerformClick()
+                        Assert.True(f.GroupBoxE.Visible)
+                        Dim gebucht As New List(Of Double)
+                        For i = 1 To f.fgErg.Rows.Count - 1
+                            If f.fgErg(i, 5) = 2 Then gebucht.Add(CDbl(f.fgErg(i, 20)))
+                        Next
+                        Assert.Equal(Zinsen.Length, gebucht.Count)
+                        For q = 0 To Zinsen.Length - 1
+                            Assert.InRange(gebucht(q), Zinsen(q) - 0.015, Zinsen(q) + 0.015)
+                        Next
+                        Assert.InRange(CDbl(f.Endsaldo.Value), 7158.38, 7158.4)
+                        Assert.Equal(CDbl(f.Endsaldo.Value), CDbl(f.Einzahlungen.Value) + CDbl(f.Auszahlungen.Value) + CDbl(f.Guthabzinsen.Value) + CDbl(f.Kreditzinsen.Value), 2)
+                        ' Another method recomputes the rate, another view shows the summary.
+                        f.Combo6.SelectedIndex = 3
+                        Assert.Equal("2,0169 %", f.Erg_.Text)
+                        f.Combo8.SelectedIndex = 5
+                        Assert.Contains(Enumerable.Range(0, f.fgK.Rows.Count).Select(Function(r) CStr(f.fgK(r, 1))), Function(t) t = "Endsaldo")
+                    End Using
+                End Sub)
+    End Sub
+
+    <Fact> Public Sub Berechnen_ohne_Zahlungen()
+        UI.Lauf(Sub()
+                    Using f As New Zinsstaffel
+                        f.Show()
+                        f.Berechnen.PerformClick()
+                        Assert.Equal("Es gibt keine Zahlungen und daher nichts zu berechnen.", f.TTs.Text)
+                        Assert.False(f.GroupBoxE.Visible)
+                    End Using
+                End Sub)
+    End Sub
+
+    ''' <summary>Own interest dates ("sonstige Termine") at the quarter ends give the same account.</summary>
+    <Fact> Public Sub Speichern_unter_und_öffnen()
+        Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "ZinsstaffelTest.ZSR")
+        IO.File.Delete(datei)
+        UI.Lauf(Sub()
+                    Using f As New Zinsstaffel
+                        Konto(f)
+                        f.Combo4.SelectedIndex = 7
+                        f.fgVerr(1, 1) = "31.03." : f.fgVerr(2, 1) = "30.06." : f.fgVerr(3, 1) = "30.09."
+                        f.Berechnen.PerformClick()
+                        Dim saldo As Double = CDbl(f.Endsaldo.Value)
+                        Assert.InRange(saldo, 7158.38, 7158.4)
+                        Dateiwahl(datei)
+                        f.SpeichernUnterToolStripMenuItem1.PerformClick()
+                        Geldanlagen.My.MyProject.Forms.Zinsstaffel_Abfrage.Kontoschluss_Datum.Value = #6/30/2024#
+                        f.ToolStripButtonNeu.PerformClick()
+                        Assert.Equal("", CStr(f.fgVerr(1, 1)))
+                        Dateiwahl(datei)
+                        f.ÖffnenToolStripMenuItem.PerformClick()
+                        Assert.Equal(7, f.Combo4.SelectedIndex)
+                        Assert.Equal("30.06.", CStr(f.fgVerr(2, 1)))
+                        UI.Dialoge.Remove(GetType(Zinsstaffel_Abfrage))
+                        f.Berechnen.PerformClick()
+                        Assert.True(f.GroupBoxE.Visible)
+                        Assert.Equal(saldo, CDbl(f.Endsaldo.Value))
+                    End Using
+                End Sub)
+    End Sub
+
+End Class
