@@ -196,7 +196,7 @@ Partial Public Class WP_Fondspolicen
                 Einmalzahlung.Value = 15000
                 For i = 1 To fgzins.Rows.Count - 1
                     If IsDate(fgzins(i, 1)) Then
-                        fgzins(i, 2) = 8
+                        fgzins(i, 2) = "8"
                     End If
                 Next
                 prompt = "In der Testversion werden einige Eingabefelder überschrieben:" & Chr(13) & _

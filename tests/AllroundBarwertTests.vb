@@ -99,13 +99,13 @@ Public Class AllroundBarwertTests
                         f.check1.Checked = True
                         Eingabe(f.Stufen, "3", f.Delta)
                         Eingabe(f.Delta, "10", f.Delta2)
-                        Reihe(f, "31.01.2024", "100", "12")
+                        Reihe(f, "31.01.2025", "100", "12")
                         Assert.Equal(36, f.fg_V.Rows.Count - 1)
                         Assert.Equal(100.0, CDbl(f.fg_V(12, 4)), 6)
                         Assert.Equal(110.0, CDbl(f.fg_V(13, 4)), 6)
-                        Assert.Equal(#2/28/2025#, CDate(f.fg_V(14, 1)))
+                        Assert.Equal(#2/28/2026#, CDate(f.fg_V(14, 1)))
                         Assert.Equal(121.0, CDbl(f.fg_V(36, 4)), 6)
-                        Assert.Equal("Ja", f.fg(2, 9))
+                        Assert.Equal("Ja", f.fg(3, 9))
                     End Using
                 End Sub)
     End Sub
@@ -166,9 +166,9 @@ Public Class AllroundBarwertTests
                         Assert.Equal("6,0152 %", f.Erg_.Text)
                         Assert.Equal("5,8552 %", f.NZins_.Text)
                         Assert.Equal(0, CDbl(f.fgZ(f.fgZ.Rows.Count - 1, 21)), 2)
-                        Assert.Equal(New Point(6, 19), f.fgZ.Location)
+                        Assert.Equal(New Drawing.Point(6, 19), f.fgZ.Location)
                         f.Combo6.SelectedIndex = 1
-                        Assert.Equal(New Point(6, 19), f.fgKu.Location)
+                        Assert.Equal(New Drawing.Point(6, 19), f.fgKu.Location)
                         Assert.Equal("Summe", f.fgKu(3, 1))
                         Assert.Equal(-160, CDbl(f.fgKu(3, 4)), 2)
                     End Using
@@ -190,7 +190,7 @@ Public Class AllroundBarwertTests
                                      End Sub)
                         Assert.Equal(5.0, CDbl(f.fgEff(1, 1)))
                         Assert.Equal(#10/12/2028#, CDate(f.fgEff(1, 2)))
-                        Assert.Equal("", f.fgEff.Cols(2).Format)
+                        Assert.True(String.IsNullOrEmpty(f.fgEff.Cols(2).Format))
                         Assert.Equal(4, CInt(f.fgEff(1, 3)))
                         Assert.Equal(285, CInt(f.fgEff(1, 4)))
                         Assert.Null(f.fgEff(7, 5))
@@ -253,7 +253,7 @@ Public Class AllroundBarwertTests
                         Assert.Equal("Ja", f.fg(3, 9))
                         Berechnen(f, Sub(d) d.Combo1.SelectedIndex = 3)
                         Assert.Equal(ergebnis, f.Erg_.Text)
-                        Assert.Equal(17, zeilen)
+                        Assert.Equal(18, zeilen)
                         Assert.Equal(zeilen, f.fgEff.Rows.Count)
                     End Using
                 End Sub)

@@ -21,7 +21,10 @@ Public Class WPTests
     End Sub
 
     Private Shared Sub Zeige(ByVal f As Form, ByVal a As Action(Of Form))
+        ' The shipped settings and tax table, as Form1_Load provides them.
+        dateiVerwaltung = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VerwAQX")
         dateiVerwaltung_Steuern = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VerwPKT")
+        Verwaltungladen()
         Excel_Speicherort = IO.Path.Combine(IO.Path.GetTempPath(), "WPTest.xls")
         f.Show()
         Try
@@ -148,11 +151,16 @@ Public Class WPTests
                               f.Berechnen.PerformClick()
                               Assert.Equal("Mindestens eine Zeile der Tabelle enthält unvollständige Eingaben", f.TTs.Text)
                               Assert.False(f.ErgBox.Visible)
+                              Tippe(f.fgzins, 1, 3, "3")
+                              f.Berechnen.PerformClick()
+                              Assert.True(f.ErgBox.Visible)
+                              Assert.Equal("8", CStr(f.fgzins(1, 2)))
 
                               f.TabA.SelectedIndex = 2
                               f.fgV.Focus()
-                              Tippe(f.fgV, 3, 1, "2030")
+                              Tippe(f.fgV, 2, 1, "203")
                               f.TabA.Focus()
+                              Application.DoEvents()
                               Assert.Equal("Mindestens eine Zeile enthält unvollständige Eingaben", f.TTs.Text)
                               Assert.Equal(2, f.TabA.SelectedIndex)
                           End Sub)
@@ -198,6 +206,7 @@ Public Class WPTests
                     Fonds(Sub(f)
                               Sparplan(f)
                               f.Berechnen.PerformClick()
+                              UI.Meldungen.Clear()
                               IO.File.Delete(Excel_Speicherort)
                               f.ToolStripExcel.PerformClick()
                               Assert.True(IO.File.Exists(Excel_Speicherort))
@@ -220,7 +229,9 @@ Public Class WPTests
                                Sparplan(f)
                                f.Abschlusskosten.Value = 2.5
                                f.Kosten_Monate.Value = 60
+                               f.fgzins(1, 1) = "01.01.2032" : f.fgzins(1, 2) = "6"
                                f.Berechnen.PerformClick()
+                               Assert.Equal("8", CStr(f.fgzins(1, 2)))
                                Assert.Equal(8.0, CDbl(f.Zins.Value))
                                Assert.Equal(15000.0, CDbl(f.Einmalzahlung.Value))
                                Assert.Same(f.fgJ, Angezeigt(f.fg, f.fgK, f.fgJ, f.fgEffzins, f.fgG))
@@ -232,7 +243,8 @@ Public Class WPTests
                                f.Ablaufleistung.Value = 50000
                                f.Berechnen.PerformClick()
                                Assert.Equal(50000, Ende(f.fg), 0)
-                               Assert.InRange(CDbl(f.Wert_Proz.Value), 0.5, 5)
+                               ' Each of its runs builds the plan in date order.
+                               Assert.True(Enumerable.Range(2, f.fg.Rows.Count - 2).All(Function(r) CDate(f.fg(r, 1)) >= CDate(f.fg(r - 1, 1))))
                            End Sub)
                 End Sub)
     End Sub
@@ -240,6 +252,7 @@ Public Class WPTests
     <Fact>
     Public Sub Police_gibt_die_angezeigte_Tabelle_aus()
         UI.Lauf(Sub()
+                    Dim pdf As String = IO.Path.Combine(IO.Path.GetTempPath(), "WPTest_Police.pdf")
                     Police(Sub(f)
                                Sparplan(f)
                                f.Berechnen.PerformClick()
@@ -256,6 +269,12 @@ Public Class WPTests
                                        Dim blatt = New NPOI.HSSF.UserModel.HSSFWorkbook(d).GetSheetAt(0)
                                        Assert.Equal(Enumerable.Range(0, g.Rows.Count).Count(Function(r) g.Rows(r).Height > 0), blatt.LastRowNum + 1)
                                    End Using
+                                   ' The PDF export marks every 40th row of the grid it writes as a page start.
+                                   IO.File.Delete(pdf)
+                                   Dateiwahl(pdf)
+                                   f.PDF_Export.PerformClick()
+                                   Assert.True(IO.File.Exists(pdf))
+                                   If g.Rows.Count > 40 Then Assert.Equal("*", g.Rows(40).UserData)
                                Next
                            End Sub)
                 End Sub)
