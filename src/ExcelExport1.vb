@@ -100,8 +100,9 @@ Module ExcelExport1
                 i += n
             End If
         End While
-        hf.Left = teile(0)
-        hf.Center = teile(1)
-        hf.Right = teile(2)
+        ' NPOI fails on an empty part, so empty parts are left unset.
+        If teile(0) <> "" Then hf.Left = teile(0)
+        If teile(1) <> "" Then hf.Center = teile(1)
+        If teile(2) <> "" Then hf.Right = teile(2)
     End Sub
 End Module

@@ -14,6 +14,9 @@ Public Module UI
     Public ReadOnly Meldungen As New List(Of String)
     ''' <summary>What to do with a modal form of a given type (fill it, then close it).</summary>
     Public ReadOnly Dialoge As New Dictionary(Of Type, Action(Of Form))
+    ' Dialogs whose action is running: the action runs outside the timer tick, so message boxes
+    ' that it opens are answered too.
+    Private ReadOnly InArbeit As New HashSet(Of Form)
 
     Public Sub Lauf(ByVal a As Action)
         SyncLock Arbeit
@@ -54,9 +57,15 @@ Public Module UI
     Private Sub Schliessen(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible Then Continue For
+            If InArbeit.Contains(f) Then Continue For
             If Dialoge.ContainsKey(f.GetType()) Then
-                Dialoge(f.GetType())(f)
-                If f.Visible Then f.Close()
+                Dim a = Dialoge(f.GetType())
+                InArbeit.Add(f)
+                f.BeginInvoke(New Action(Sub()
+                                             a(f)
+                                             If f.Visible Then f.Close()
+                                             InArbeit.Remove(f)
+                                         End Sub))
             ElseIf f.GetType().Name = "MessageBoxForm" Then
                 Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Meldungen.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))

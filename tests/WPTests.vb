@@ -1,5 +1,4 @@
 Imports C1.Win.C1FlexGrid
-Imports Geldanlagen
 
 ''' <summary>
 ''' The securities screens WP2 ("Fonds") and WP_Fondspolicen, on the default instances that Form1
@@ -21,17 +20,21 @@ Public Class WPTests
     End Sub
 
     Private Shared Sub Zeige(ByVal f As Form, ByVal a As Action(Of Form))
-        ' The shipped settings and tax table, as Form1_Load provides them.
-        dateiVerwaltung = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VerwAQX")
-        dateiVerwaltung_Steuern = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VerwPKT")
-        Verwaltungladen()
-        Excel_Speicherort = IO.Path.Combine(IO.Path.GetTempPath(), "WPTest.xls")
+        Daten()
         f.Show()
         Try
             a(f)
         Finally
             f.Close()
         End Try
+    End Sub
+
+    ''' <summary>The shipped settings and tax table, as Form1_Load provides them.</summary>
+    Private Shared Sub Daten()
+        dateiVerwaltung = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VerwAQX")
+        dateiVerwaltung_Steuern = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VerwPKT")
+        Verwaltungladen()
+        Excel_Speicherort = IO.Path.Combine(IO.Path.GetTempPath(), "WPTest.xls")
     End Sub
 
     ''' <summary>
@@ -85,6 +88,26 @@ Public Class WPTests
     Private Shared Function Ende(ByVal g As C1FlexGrid) As Double
         Return CDbl(g(g.Rows.Count - 1, 29))
     End Function
+
+    <Fact>
+    Public Sub Öffnen_wie_Form1()
+        UI.Lauf(Sub()
+                    Daten()
+                    Dim titel As String = "", steuerjahr As Object = Nothing, ergebnis As Boolean = True
+                    UI.Dialoge(GetType(WP2)) = Sub(f)
+                                                   titel = f.Text
+                                                   steuerjahr = CType(f, WP2).fgV(1, 1)
+                                                   ergebnis = CType(f, WP2).ErgBox.Visible Or CType(f, WP2).p.Enabled
+                                               End Sub
+                    Geldanlagen.My.MyProject.Forms.WP2.ShowDialog()
+                    Assert.Equal("Fonds - Geldanlagen", titel)
+                    Assert.Equal("2009", CStr(steuerjahr))
+                    Assert.False(ergebnis)
+                    UI.Dialoge(GetType(WP_Fondspolicen)) = Sub(f) titel = f.Text
+                    Geldanlagen.My.MyProject.Forms.WP_Fondspolicen.ShowDialog()
+                    Assert.Equal("Fondspolicen - Geldanlagen", titel)
+                End Sub)
+    End Sub
 
     <Fact>
     Public Sub Fonds_rechnet_mit_Testwerten_ohne_und_mit_Steuern()

@@ -1,0 +1,21 @@
+Public Class HilfeTests
+    ''' <summary>
+    ''' "? > Hilfe" in the main window (whose own shortcut is F1) opens Geldanlage.chm next to the
+    ''' program once, in the viewer that MONO_HELP_VIEWER names, and does not run itself again.
+    ''' </summary>
+    <Fact>
+    Public Sub Hilfe_OeffnetDieHilfedateiEinmal()
+        Dim log = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(log & ".sh", "#!/bin/sh" & vbLf & "echo ""$1"" >> " & log & vbLf)
+        Process.Start("chmod", "+x " & log & ".sh").WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", log & ".sh")
+        UI.Lauf(Sub()
+                    Dim f As New Form1
+                    f.Show()
+                    f.HilfeToolStripMenuItem1.PerformClick()
+                    f.Close()
+                End Sub)
+        Threading.Thread.Sleep(1000)
+        Assert.Equal({IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Form1).Assembly.Location), "Geldanlage.chm")}, IO.File.ReadAllLines(log))
+    End Sub
+End Class
