@@ -40,6 +40,25 @@ Public Class InflationSkontoTests
                 End Sub)
     End Sub
 
+    ''' <summary>The 30/360 day count under Inflation: the 31st and the end of February count as the 30th.</summary>
+    <Fact> Public Sub Inflation_Zinstage_Monatsende()
+        UI.Lauf(Sub()
+                    Using f As New Inflation
+                        f.Show()
+                        f.Anfvermögen.Value = 1000 : f.Zins.Value = 2
+                        f.Anfdatum.Value = #1/31/2024# : f.Enddatum.Value = #2/29/2024#
+                        f.Berechnen.PerformClick()
+                        Assert.Equal(30, CInt(f.Zeitraum.Value))
+                        f.Anfdatum.Value = #2/28/2023# : f.Enddatum.Value = #3/31/2023#
+                        f.Berechnen.PerformClick()
+                        Assert.Equal(30, CInt(f.Zeitraum.Value))
+                        f.Anfdatum.Value = #3/31/2023# : f.Enddatum.Value = #2/28/2023#
+                        f.Berechnen.PerformClick()
+                        Assert.Equal(-30, CInt(f.Zeitraum.Value))
+                    End Using
+                End Sub)
+    End Sub
+
     <Fact> Public Sub Inflation_Neu()
         UI.Lauf(Sub()
                     Using f As New Inflation
