@@ -53,7 +53,7 @@ Partial Module Steuermodul
 				fg(0, 31) = "WS-Zinsen"
 				fg(0, 32) = "kum WS-Zinsen"
 				
-				.Cols(1).DataType = GetType(Date)
+				.Cols(1).DataType = GetType(String)
 				.Cols(3).DataType = GetType(Double)
 				.Cols(4).DataType = GetType(Double)
 				.Cols(5).DataType = GetType(Byte)

@@ -129,7 +129,7 @@ Partial Public Class WP2
                 Zins.Value = 8
                 Einmalzahlung.Value = 15000
                 For i = 1 To fgzins.Rows.Count - 1
-                    If IsDate(fgzins.Item(i, 1)) Then fgzins.Item(i, 2) = "8"
+                    If IsDate(fgzins.Item(i, 1)) Then fgzins.Item(i, 2) = 8
                 Next
                 prompt = "In der Testversion werden einige Eingabefelder überschrieben:" & Chr(13) & "Zins = 8%" & Chr(13) & "Anfangsvermögen: 15.000 €"
                 reply = MsgBox(prompt, , "OK")
@@ -151,6 +151,8 @@ Partial Public Class WP2
             End If
 
             fg.Clear()
+            ' The engine leaves column 1 typed String; dates must sort as dates.
+            fg.Cols(1).DataType = GetType(Date)
             ich = 1
             If check3.Checked = True Then
                 Block = DynAnz.Value

@@ -196,7 +196,7 @@ Partial Public Class WP_Fondspolicen
                 Einmalzahlung.Value = 15000
                 For i = 1 To fgzins.Rows.Count - 1
                     If IsDate(fgzins(i, 1)) Then
-                        fgzins(i, 2) = "8"
+                        fgzins(i, 2) = 8
                     End If
                 Next
                 prompt = "In der Testversion werden einige Eingabefelder überschrieben:" & Chr(13) & _
@@ -340,6 +340,8 @@ Partial Public Class WP_Fondspolicen
         ' The grid is rebuilt from scratch. This time the payments carry the management cost, and
         ' rate changes, fees and interest dates are added.
         fg.Clear()
+        ' The engine leaves column 1 typed String; dates must sort as dates.
+        fg.Cols(1).DataType = GetType(Date)
 
         startzeile = 1
         Zinskonditionenreihe_WP(fg, Firstdatum, "Zinsänderung", 1, 1, 1, Wert_Proz.Value, Zins.Value, Zins.Value, 0, Zins.Value, Zins.Value, 0, 1, Enddatum.Value, 1, startzeile)
