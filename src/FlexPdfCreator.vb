@@ -104,8 +104,14 @@ Public Class FlexPdfCreator
                 For Each r In b
                     Dim x As Double = rand
                     Dim h As Double = fg.Rows(r).Height * maß
-                    For Each c In spalten
+                    For k As Integer = 0 To spalten.Count - 1
+                        Dim c As Integer = spalten(k)
                         Dim zelle As New XRect(x, y, fg.Cols(c).Width * maß, h)
+                        ' Equal neighbours on a merging row are drawn as one cell, as the grid shows them.
+                        While fg.AllowMerging <> AllowMergingEnum.None AndAlso fg.Rows(r).AllowMerging AndAlso k + 1 < spalten.Count AndAlso fg(r, c) IsNot Nothing AndAlso Equals(fg(r, c), fg(r, spalten(k + 1)))
+                            k += 1
+                            zelle.Width += fg.Cols(spalten(k)).Width * maß
+                        End While
                         If r < fg.Rows.Fixed OrElse c < fg.Cols.Fixed Then gfx.DrawRectangle(XBrushes.LightGray, zelle)
                         gfx.DrawRectangle(New XPen(XColors.Gray, 0.5), zelle)
                         Dim ausrichtung As TextAlignEnum = If(r < fg.Rows.Fixed, fg.Rows(r).TextAlign, fg.Cols(c).TextAlign)
