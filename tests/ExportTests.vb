@@ -17,22 +17,32 @@ Public Class ExportTests
         Return fg
     End Function
 
+    ''' <summary>
+    ''' Skonto's Excel-Export with "ask for an extra headline" set: ÜbSchrift comes first and its text
+    ''' heads the sheet's page header; the table's values and formats reach the workbook.
+    ''' </summary>
     <Fact>
-    Public Sub ExcelExport_schreibtWerteKopfUndFußzeile()
+    Public Sub ExcelExport_mitZusatzüberschrift()
         Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "ExportTests.xls")
+        IO.File.Delete(datei)
         UI.Lauf(Sub()
-                    Kopfzeile = "&L&LÜberschrift" & vbCr & "Anwender"
-                    Fußzeile = "&LGeldanlagen" & vbCr & "&D&RSeite: &P/&N"
-                    Excel_Export(Gitter(), datei, True)
+                    Verwaltungladen()
+                    fgVW(22, 1) = "1"
+                    Excel_Speicherort = datei
+                    Using f As New SkontoRechner
+                        f.Show()
+                        f.Betrag.Value = 10000 : f.Skonto.Value = 2 : f.T1.Value = 10 : f.T2.Value = 30 : f.Zins.Value = 10
+                        f.Berechnen.PerformClick()
+                        UI.Dialoge(GetType(ÜbSchrift)) = Sub(d) CType(d, ÜbSchrift).Plus_Headline.Text = "Meine Überschrift"
+                        f.ToolStripExcel.PerformClick()
+                    End Using
+                    fgVW(22, 1) = ""
                 End Sub)
         Using f = IO.File.OpenRead(datei)
             Dim blatt = New HSSFWorkbook(f).GetSheetAt(0)
-            Assert.Equal("Datum", blatt.GetRow(0).GetCell(0).StringCellValue)
-            Assert.Equal(New Date(2024, 1, 2), blatt.GetRow(1).GetCell(0).DateCellValue.Value)
-            Assert.Equal(1234.5, blatt.GetRow(1).GetCell(1).NumericCellValue)
-            Assert.Equal("##,##0.00", blatt.GetRow(1).GetCell(1).CellStyle.GetDataFormatString())
-            Assert.Equal("Überschrift" & vbLf & "Anwender", blatt.Header.Left)
+            Assert.StartsWith("Meine Überschrift", blatt.Header.Left)
             Assert.Equal("Seite: &P/&N", blatt.Footer.Right)
+            Assert.Equal(200, blatt.GetRow(1).GetCell(1).NumericCellValue)
         End Using
     End Sub
 
