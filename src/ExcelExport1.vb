@@ -30,13 +30,6 @@ Module ExcelExport1
                 If fg.Cols(c).Width = 0 Then Continue For
                 If z = 0 Then sheet.SetColumnWidth(s, Math.Min(255 * 256, fg.Cols(c).Width * 256 \ 7))
                 Dim wert As Object = fg(r, c)
-                Dim typ As Type = If(fg.Rows(r).DataType, fg.Cols(c).DataType)
-                ' Callers type a column as Date just before the export, so its cells may still hold text.
-                If TypeOf wert Is String AndAlso typ IsNot Nothing AndAlso r >= fg.Rows.Fixed Then
-                    Dim d As Date, x As Double
-                    If typ Is GetType(Date) AndAlso Date.TryParse(wert, d) Then wert = d
-                    If typ IsNot GetType(Date) AndAlso typ IsNot GetType(String) AndAlso Double.TryParse(wert, x) Then wert = x
-                End If
                 Dim zelle As ICell = zeile.CreateCell(s)
                 Dim format As String = ""
                 If r < fg.Rows.Fixed Then

@@ -210,6 +210,22 @@ Namespace C1.Win.C1FlexGrid
             Return ConvertValue(value, CellType(row, col))
         End Function
 
+        ''' <summary>
+        ''' Converts the data cells of a row or column whose DataType was just set, as callers type a
+        ''' column before an export "so dates reach Excel as dates rather than text".
+        ''' </summary>
+        Friend Sub Retype(row As GridRow, col As GridColumn)
+            Dim r0 = If(row Is Nothing, _rows.Fixed, _rows.List.IndexOf(row))
+            Dim r1 = If(row Is Nothing, _data.Count - 1, r0)
+            Dim c0 = If(col Is Nothing, _cols.Fixed, _cols.List.IndexOf(col))
+            Dim c1 = If(col Is Nothing, _cols.Count - 1, c0)
+            For r = Math.Max(r0, 0) To r1
+                For c = Math.Max(c0, 0) To c1
+                    _data(r)(c) = ConvertForCell(r, c, _data(r)(c))
+                Next
+            Next
+        End Sub
+
         ''' <summary>Converts to the type in the current culture; what can't be converted is kept as it is.</summary>
         Friend Shared Function ConvertValue(value As Object, type As Type) As Object
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing

@@ -198,7 +198,15 @@ Namespace C1.Win.C1FlexGrid
                 _height = value : Grid.LayoutChanged()
             End Set
         End Property
+        Private _dataType As Type
         Public Property DataType As Type
+            Get
+                Return _dataType
+            End Get
+            Set(value As Type)
+                _dataType = value : Grid.Retype(Me, Nothing)
+            End Set
+        End Property
         Public Property TextAlign As TextAlignEnum = TextAlignEnum.GeneralCenter
         Public Property UserData As Object
         Public Property AllowMerging As Boolean
@@ -230,7 +238,15 @@ Namespace C1.Win.C1FlexGrid
                 _width = value : Grid.LayoutChanged()
             End Set
         End Property
+        Private _dataType As Type
         Public Property DataType As Type
+            Get
+                Return _dataType
+            End Get
+            Set(value As Type)
+                _dataType = value : Grid.Retype(Nothing, Me)
+            End Set
+        End Property
         Public Property Format As String
             Get
                 Return _format
