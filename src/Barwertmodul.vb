@@ -62,10 +62,12 @@ Module Barwertmodul
         If z.Count = 0 Then Exit Sub
         Dim Bezug As Date = z.Min(Function(p) p.Key)
         Dim Wert = Function(i As Double) z.Sum(Function(p) p.Value * Faktor(Methode, i, Bezug, p.Key, 0, 0))
+        Dim wa, wb As Double
         For k = 0 To 109
             a = If(k < 100, k, 100 - k) / 10
             b = If(k < 100, a + 0.1, Math.Max(a - 0.1, -0.99))
-            If Math.Sign(Wert(a)) * Math.Sign(Wert(b)) <= 0 And Wert(a) <> Wert(b) Then
+            wa = Wert(a) : wb = Wert(b)
+            If Math.Sign(wa) * Math.Sign(wb) <= 0 And wa <> wb Then
                 existiert = True
                 Exit For
             End If
@@ -73,7 +75,8 @@ Module Barwertmodul
         If Not existiert Then Exit Sub
         For n = 1 To 100
             Dim m As Double = (a + b) / 2
-            If Math.Sign(Wert(a)) * Math.Sign(Wert(m)) <= 0 Then b = m Else a = m
+            Dim wm As Double = Wert(m)
+            If Math.Sign(wa) * Math.Sign(wm) <= 0 Then b = m Else a = m : wa = wm
         Next
         Effzins = (a + b) / 2 * 100
         Bewerten(fg, Methode, Effzins, Bezug, 1, fgErg, "Barwert")
