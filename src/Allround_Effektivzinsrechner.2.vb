@@ -33,9 +33,8 @@ Partial Public Class Allround_Effektivzinsrechner
     End Sub
 
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
-        ' Sends F1 and waits for it to be processed, so help opens the same way as pressing the
-        ' key.
-        My.Computer.Keyboard.SendKeys("{F1}", True)
+        ' Opens the help at this form's keyword, as F1 does.
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace, HelpProvider1.GetHelpKeyword(Me))
     End Sub
 #End Region
 

@@ -702,8 +702,8 @@ Public Class BarwertRechner
     End Sub
 
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
-        ' F1 triggers the HelpProvider set on the form.
-        My.Computer.Keyboard.SendKeys("{F1}", True)
+        ' Opens the help at this form's keyword, as F1 does.
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace, HelpProvider1.GetHelpKeyword(Me))
     End Sub
 
     Private Sub p_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles p.Click

@@ -780,8 +780,8 @@ Public Class Inflation
     End Sub
 
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
-        ' Sends F1 so the HelpProvider opens help just as it would for the key itself.
-        My.Computer.Keyboard.SendKeys("{F1}", True)
+        ' Opens the help at this form's keyword, as F1 does.
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace, HelpProvider1.GetHelpKeyword(Me))
     End Sub
     Private Sub p_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles p.Click
         drucken()

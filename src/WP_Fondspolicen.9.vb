@@ -282,8 +282,8 @@ Partial Public Class WP_Fondspolicen
     End Sub
 
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
-        ' True waits until the key has been processed.
-        My.Computer.Keyboard.SendKeys("{F1}", True)
+        ' Opens the help at this form's keyword, as F1 does.
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace, HelpProvider1.GetHelpKeyword(Me))
     End Sub
 
     Private Sub p_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles p.Click

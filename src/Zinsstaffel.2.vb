@@ -35,8 +35,8 @@ Partial Public Class Zinsstaffel
     End Sub
 
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
-        ' True waits until the F1 keystroke has been processed by the active control.
-        My.Computer.Keyboard.SendKeys("{F1}", True)
+        ' Opens the help at this form's keyword, as F1 does.
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace, HelpProvider1.GetHelpKeyword(Me))
     End Sub
 
     Private Sub TextBox_Leave_ZahlA(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delta.Leave, Delta2.Leave, Betrag.Leave, Guthaben_Zins2.Leave, Guthaben_Zins1.Leave, Kredit_Zins2.Leave, Kredit_Zins1.Leave, Kreditlinie.Leave, Guthabenlinie.Leave
