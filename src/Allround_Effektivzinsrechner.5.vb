@@ -176,7 +176,7 @@ Partial Public Class Allround_Effektivzinsrechner
                             fgEff(i, 1) = Barw
 
                             '******  1. Spalte (links) für die Dynamische Amortisation   **************
-                            For z = fg2.Rows.Count - 2 To 3 Step -1
+                            For z = fg2.Rows.Count - 2 To 1 Step -1
                                 If fg2(z, 8) >= 0 Then
                                     Call ZinstagePANGV(fg2(z, 1), fg2(z + 1, 1), zt)
                                     ' Linear interpolation between the last schedule row with a

@@ -126,8 +126,10 @@ Module Barwertmodul
         Next
         Nominalzins = z1
         fg(0, 21) = "Kontostand"
+        ' Rows keep their height through Clear and move with the sort: the condition row that an
+        ' earlier plan hid would hide a payment.
         For k = 1 To fg.Rows.Count - 1
-            fg(k, 21) = fg(k, 24)
+            fg(k, 21) = fg(k, 24) : fg.Rows(k).Height = -1
         Next
     End Sub
 

@@ -175,6 +175,40 @@ Public Class AllroundBarwertTests
                 End Sub)
     End Sub
 
+    ''' <summary>A second plan hides only its condition row, not the payout that the first plan's hidden row 1 now holds.</summary>
+    <Fact> Public Sub Allround_zweiter_Tilgungsplan_zeigt_alle_Zahlungen()
+        UI.Lauf(Sub()
+                    Using f = Kredit()
+                        For n = 1 To 2
+                            Berechnen(f, Sub(d) d.rb4.Checked = True)
+                        Next
+                        Assert.Equal(0, f.fgZ.Rows(1).Height)
+                        For r = 2 To f.fgZ.Rows.Count - 1
+                            Assert.True(f.fgZ.Rows(r).Height > 0)
+                        Next
+                        Assert.Equal(-5000, CDbl(f.fgZ(2, 4)))
+                    End Using
+                End Sub)
+    End Sub
+
+    ''' <summary>Payback between the first and second return: at 0 % 240 interest days after 01.01.2025, at 10 % 326.</summary>
+    <Fact> Public Sub Allround_Amortisation_bei_den_ersten_Rueckfluessen()
+        UI.Lauf(Sub()
+                    Using f As New Allround_Effektivzinsrechner
+                        f.Show()
+                        Reihe(f, "01.01.2024", "5000", "1")
+                        Reihe(f, "01.01.2025", "-3000", "3", 1)
+                        Berechnen(f, Sub(d)
+                                         d.rb5.Checked = True
+                                         d.Amzins.Value = 10 : d.Zinsschritt.Value = 2
+                                     End Sub)
+                        Assert.Equal(#8/29/2025#, CDate(f.fgEff(1, 2)))
+                        Assert.Equal(#11/27/2025#, CDate(f.fgEff(6, 2)))
+                        Assert.Null(f.fgEff(6, 5))
+                    End Using
+                End Sub)
+    End Sub
+
     ''' <summary>
     ''' Payback (classic) for 5 % .. 15 %: at 5 % between 01.01.2028 and 01.01.2029, 285 interest days
     ''' after the first; from 12 % beyond the last return. Run after the effective rate, whose table
