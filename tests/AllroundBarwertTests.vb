@@ -354,25 +354,19 @@ Public Class AllroundBarwertTests
                 End Sub)
     End Sub
 
-    ''' <summary>The trial version discounts at 12 %: PAngV (alt) on 01.01.2024, the table shown, and the effective rate.</summary>
+    ''' <summary>The trial version discounts at 12 % whatever is typed: PAngV (alt) on 01.01.2024, the table shown, and the effective rate.</summary>
     <Fact> Public Sub Barwert_Berechnen()
         UI.Lauf(Sub()
-                    Using b As New Barwert_Abfrage
-                        b.Show()
-                        b.Barzins.Value = 7
-                        b.OK.PerformClick()
-                        Assert.Equal(12.0, CDbl(b.Barzins.Value))
-                        Assert.EndsWith("Zins = 12%", UI.Meldungen.Last())
-                    End Using
                     Using f As New BarwertRechner
                         f.Show()
                         Zahlungen(f)
-                        ' Closed by the test's timer (as with the window's X, which counts as OK) at the trial rate.
                         UI.Dialoge(GetType(Barwert_Abfrage)) = Sub(d)
-                                                                    CType(d, Barwert_Abfrage).Barzins.Value = 12
+                                                                    CType(d, Barwert_Abfrage).Barzins.Value = 7
                                                                     CType(d, Barwert_Abfrage).combo4.SelectedIndex = 0
+                                                                    CType(d, Barwert_Abfrage).OK.PerformClick()
                                                                 End Sub
                         f.Berechnen.PerformClick()
+                        Assert.EndsWith("Zins = 12%", UI.Meldungen.Last())
                         Assert.Equal("-149,83", f.Erg_.Text)
                         Assert.Equal("5,96028 %", f.ErgEff_.Text)
                         Assert.Equal(13, f.fgEff.Rows.Count - 1)

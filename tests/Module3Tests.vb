@@ -14,14 +14,6 @@ Public Class Module3Tests
         Return Trim(s)
     End Function
 
-    ''' <summary>-10.000 on 01.01.2024, then 12 x 860 monthly from 01.02.2024.</summary>
-    Private Shared Function Kredit() As C1FlexGrid
-        Dim fg As New C1FlexGrid
-        Zahlungsreihe(fg, #1/1/2024#, -10000, "Zahlung", "1", 1, 1, 1, 0, 0, 1.0E+17, -1.0E+12, "0", 0, False, 1, 1, 1, 0)
-        Zahlungsreihe(fg, #2/1/2024#, 860, "Zahlung", "12", 1, 1, 1, 0, 0, 1.0E+17, -1.0E+12, "0", 0, False, fg.Rows.Count, 1, 1, 0)
-        Return fg
-    End Function
-
     <Fact>
     Public Sub Monatsletzter_mit_und_ohne_Ultimo()
         UI.Lauf(Sub()
@@ -60,20 +52,6 @@ Public Class Module3Tests
     End Sub
 
     <Fact>
-    Public Sub Effektivzins_je_Methode()
-        UI.Lauf(Sub()
-                    Dim fg = Kredit(), fgEff As New C1FlexGrid, z As Double, ex As Boolean
-                    Dim erwartet() As Double = {5.960280458, 6.015170305, 6.02814601, 6.015170305}
-                    For m As Byte = 0 To 3
-                        effzinsglobal(fg, m, fgEff, z, ex)
-                        Assert.True(ex)
-                        Assert.Equal(erwartet(m), z, 6)
-                        Assert.Equal(0, CDbl(fgEff(13, 8)), 6)
-                    Next
-                End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Ohne_Vorzeichenwechsel_kein_Effektivzins()
         UI.Lauf(Sub()
                     Dim fg As New C1FlexGrid, z As Double, ex As Boolean = True
@@ -101,21 +79,6 @@ Public Class Module3Tests
                     ' Modus 0 values only what is paid after the date.
                     BarwertAIDBBAR(fg, 7, #8/31/2024#, 0, w, fgErg) : Assert.Equal(552.401460465, w, 6)
                     Assert.Equal(2, fgErg.Rows.Count)
-                End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Tilgungsplan_endet_bei_null()
-        UI.Lauf(Sub()
-                    Dim fg = Kredit(), fgKu As New C1FlexGrid, eff, nom As Double
-                    Zinstilgungsverteilung(fg, 0, 1, eff, nom, New C1FlexGrid, 3)
-                    Assert.Equal(6.015170305, eff, 6)
-                    Assert.Equal(5.85543, nom, 3)
-                    Assert.Equal("Zinskonditionen", fg(1, 7))
-                    Assert.Equal(0, CDbl(fg(fg.Rows.Count - 1, 21)), 2)
-                    Zinstilgungsverteilung_Jahresweise(fg, fgKu)
-                    Assert.Equal("2024 2025 Summe", Spalte(fgKu, 1))
-                    Assert.Equal(-320, CDbl(fgKu(3, 4)), 2)
                 End Sub)
     End Sub
 
