@@ -55,18 +55,21 @@ Module Barwertmodul
     ''' the rate found.
     ''' </summary>
     Public Sub effzinsglobal(ByVal fg As C1FlexGrid, ByVal Methode As Byte, ByVal fgErg As C1FlexGrid, ByRef Effzins As Double, ByRef existiert As Boolean)
-        Dim z = Zahlungen(fg)
+        Dim Beträge() As Double = Nothing
+        Dim Daten() As Date = Zahlungen(fg, Beträge)
         Dim a, b As Double
         existiert = False
         Effzins = 0
-        If z.Count = 0 Then Exit Sub
-        Dim Bezug As Date = z.Min(Function(p) p.Key)
-        Dim Wert = Function(i As Double) z.Sum(Function(p) p.Value * Faktor(Methode, i, Bezug, p.Key, 0, 0))
+        If Daten.Length = 0 Then Exit Sub
+        Dim Bezug As Date = Daten(0)
+        For Each Datum In Daten
+            If Datum < Bezug Then Bezug = Datum
+        Next
         Dim wa, wb As Double
         For k = 0 To 109
-            a = If(k < 100, k, 100 - k) / 10
-            b = If(k < 100, a + 0.1, Math.Max(a - 0.1, -0.99))
-            wa = Wert(a) : wb = Wert(b)
+            a = IIf(k < 100, k, 100 - k) / 10
+            b = IIf(k < 100, a + 0.1, Math.Max(a - 0.1, -0.99))
+            wa = Wert(Methode, a, Bezug, Daten, Beträge) : wb = Wert(Methode, b, Bezug, Daten, Beträge)
             If Math.Sign(wa) * Math.Sign(wb) <= 0 And wa <> wb Then
                 existiert = True
                 Exit For
@@ -75,12 +78,23 @@ Module Barwertmodul
         If Not existiert Then Exit Sub
         For n = 1 To 100
             Dim m As Double = (a + b) / 2
-            Dim wm As Double = Wert(m)
+            Dim wm As Double = Wert(Methode, m, Bezug, Daten, Beträge)
             If Math.Sign(wa) * Math.Sign(wm) <= 0 Then b = m Else a = m : wa = wm
         Next
         Effzins = (a + b) / 2 * 100
         Bewerten(fg, Methode, Effzins, Bezug, 1, fgErg, "Barwert")
     End Sub
+
+    ''' <summary>
+    ''' Sum of the payments valued at Bezug, rate i as a fraction.
+    ''' </summary>
+    Private Function Wert(ByVal Methode As Integer, ByVal i As Double, ByVal Bezug As Date, ByVal Daten() As Date, ByVal Beträge() As Double) As Double
+        Dim Summe As Double = 0
+        For k = 0 To Daten.Length - 1
+            Summe += Beträge(k) * Faktor(Methode, i, Bezug, Daten(k), 0, 0)
+        Next
+        Return Summe
+    End Function
 
     ''' <summary>
     ''' Turns the sorted payment series fg into an interest and repayment plan. A condition row
@@ -116,8 +130,8 @@ Module Barwertmodul
         fg(1, 25) = Zinsmethode
         fg(1, 26) = Zinsmethode
         fg(1, 27) = 1
-        Dim z0 As Double = If(ok, Effzins, 0), s0 As Double = Endsaldo(fg, z0)
-        Dim z1 As Double = If(ok, Effzins - 0.1, 10), s1 As Double = Endsaldo(fg, z1)
+        Dim z0 As Double = IIf(ok, Effzins, 0), s0 As Double = Endsaldo(fg, z0)
+        Dim z1 As Double = IIf(ok, Effzins - 0.1, 10), s1 As Double = Endsaldo(fg, z1)
         For k = 1 To 50
             If Math.Abs(s1) < 0.005 Or s1 = s0 Or Math.Abs(z1 - z0) < 0.000001 Then Exit For
             Dim z2 As Double = z1 - s1 * (z1 - z0) / (s1 - s0)
@@ -167,60 +181,72 @@ Module Barwertmodul
     ''' Fills fgErg and returns the sum of the valued payments.
     ''' </summary>
     Private Function Bewerten(ByVal fg As C1FlexGrid, ByVal Methode As Integer, ByVal Zins As Double, ByVal Datum As Date, ByVal Modus As Integer, ByVal fgErg As C1FlexGrid, ByVal Titel As String) As Double
-        Dim z = Zahlungen(fg)
+        Dim Beträge() As Double = Nothing
+        Dim Daten() As Date = Zahlungen(fg, Beträge)
         Dim r, Jahre As Integer
         Dim Zeit, f, Summe, Summe2 As Double
-        fgErg.Rows.Count = z.Count + 1
+        fgErg.Rows.Count = Daten.Length + 1
         fgErg.Cols.Count = 9
         fgErg(0, 1) = "Datum"
         fgErg(0, 2) = "Zahlung"
         fgErg(0, 3) = "kumul. Zahlungen"
         fgErg(0, 4) = "Jahre"
-        fgErg(0, 5) = If(Methode = 3, "Jahre", "Tage")
-        fgErg(0, 6) = If(Titel = "Endwert", "Aufzinsungsfaktor", "Abzinsungsfaktor")
+        fgErg(0, 5) = IIf(Methode = 3, "Jahre", "Tage")
+        fgErg(0, 6) = IIf(Titel = "Endwert", "Aufzinsungsfaktor", "Abzinsungsfaktor")
         fgErg(0, 7) = Titel
         fgErg(0, 8) = "kumul. " & Titel
         fgErg.Cols(0).Width = 0
         fgErg.Cols(1).Width = 70
         fgErg.Cols(2).Width = 80
         fgErg.Cols(3).Width = 120
-        fgErg.Cols(4).Width = If(Methode = 0, 40, 0)
-        fgErg.Cols(5).Width = If(Methode = 0, 50, 90)
+        fgErg.Cols(4).Width = IIf(Methode = 0, 40, 0)
+        fgErg.Cols(5).Width = IIf(Methode = 0, 50, 90)
         fgErg.Cols(6).Width = 105
         fgErg.Cols(7).Width = 90
         fgErg.Cols(8).Width = 95
         fgErg.Cols(2).Format = "##,##0.00"
         fgErg.Cols(3).Format = "##,##0.00"
-        fgErg.Cols(5).Format = If(Methode = 3, "##,##0.000", "##,##0")
+        fgErg.Cols(5).Format = IIf(Methode = 3, "##,##0.000", "##,##0")
         fgErg.Cols(6).Format = "##,##0.00000"
         fgErg.Cols(7).Format = "##,##0.00"
         fgErg.Cols(8).Format = "##,##0.00"
         fgErg.Rows(0).TextAlign = TextAlignEnum.CenterCenter
-        For Each p In z
-            If Modus = 0 And p.Key <= Datum Then Continue For
-            f = Faktor(Methode, Zins / 100, Datum, p.Key, Jahre, Zeit)
-            Summe += p.Value
-            Summe2 += p.Value * f
+        For k = 0 To Daten.Length - 1
+            If Modus = 0 And Daten(k) <= Datum Then Continue For
+            f = Faktor(Methode, Zins / 100, Datum, Daten(k), Jahre, Zeit)
+            Summe += Beträge(k)
+            Summe2 += Beträge(k) * f
             r += 1
-            fgErg(r, 1) = p.Key
-            fgErg(r, 2) = p.Value
+            fgErg(r, 1) = Daten(k)
+            fgErg(r, 2) = Beträge(k)
             fgErg(r, 3) = Summe
             fgErg(r, 4) = Jahre
             fgErg(r, 5) = Zeit
             fgErg(r, 6) = f
-            fgErg(r, 7) = p.Value * f
+            fgErg(r, 7) = Beträge(k) * f
             fgErg(r, 8) = Summe2
         Next
         fgErg.Rows.Count = r + 1
         Return Summe2
     End Function
 
-    Private Function Zahlungen(ByVal fg As C1FlexGrid) As List(Of KeyValuePair(Of Date, Double))
-        Dim z As New List(Of KeyValuePair(Of Date, Double))
+    ''' <summary>
+    ''' The dates of the rows with a date, in grid order; Beträge receives their amounts (0 where
+    ''' column 4 holds no number).
+    ''' </summary>
+    Private Function Zahlungen(ByVal fg As C1FlexGrid, ByRef Beträge() As Double) As Date()
+        Dim Daten(fg.Rows.Count - 1) As Date
+        ReDim Beträge(fg.Rows.Count - 1)
+        Dim Anzahl As Integer = 0
         For i = 1 To fg.Rows.Count - 1
-            If IsDate(fg(i, 1)) Then z.Add(New KeyValuePair(Of Date, Double)(CDate(fg(i, 1)), If(IsNumeric(fg(i, 4)), CDbl(fg(i, 4)), 0)))
+            If IsDate(fg(i, 1)) Then
+                Daten(Anzahl) = CDate(fg(i, 1))
+                If IsNumeric(fg(i, 4)) Then Beträge(Anzahl) = CDbl(fg(i, 4))
+                Anzahl += 1
+            End If
         Next
-        Return z
+        ReDim Preserve Daten(Anzahl - 1), Beträge(Anzahl - 1)
+        Return Daten
     End Function
 
     ''' <summary>

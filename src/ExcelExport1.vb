@@ -20,7 +20,8 @@ Module ExcelExport1
         Dim sheet As ISheet = book.CreateSheet("Tabelle1")
         Dim fett As IFont = book.CreateFont()
         fett.IsBold = True
-        Dim stile As New Dictionary(Of String, ICellStyle)
+        Dim formate() As String = {}
+        Dim stile() As ICellStyle = {}
         Dim z As Integer = 0
         For r As Integer = 0 To fg.Rows.Count - 1
             If fg.Rows(r).Height = 0 Then Continue For
@@ -47,12 +48,18 @@ Module ExcelExport1
                     zelle.SetCellValue(Convert.ToString(wert))
                 End If
                 If format <> "" Then
-                    If Not stile.ContainsKey(format) Then
+                    Dim stilNummer As Integer
+                    For stilNummer = 0 To formate.Length - 1
+                        If formate(stilNummer) = format Then Exit For
+                    Next
+                    If stilNummer = formate.Length Then
                         Dim stil As ICellStyle = book.CreateCellStyle()
                         If format = "fett" Then stil.SetFont(fett) Else stil.DataFormat = book.CreateDataFormat().GetFormat(format)
-                        stile(format) = stil
+                        ReDim Preserve formate(stilNummer), stile(stilNummer)
+                        formate(stilNummer) = format
+                        stile(stilNummer) = stil
                     End If
-                    zelle.CellStyle = stile(format)
+                    zelle.CellStyle = stile(stilNummer)
                 End If
                 s += 1
             Next
@@ -60,9 +67,12 @@ Module ExcelExport1
         Next
         Kopfteile(sheet.Header, Kopfzeile)
         Kopfteile(sheet.Footer, Fußzeile)
-        Using datei As New IO.FileStream(Speicherort, IO.FileMode.Create)
+        Dim datei As New IO.FileStream(Speicherort, IO.FileMode.Create)
+        Try
             book.Write(datei)
-        End Using
+        Finally
+            datei.Dispose()
+        End Try
         Try
             Process.Start(Speicherort)
         Catch
@@ -78,7 +88,8 @@ Module ExcelExport1
     Private Sub Kopfteile(ByVal hf As IHeaderFooter, ByVal text As String)
         Dim teile() As String = {"", "", ""}
         Dim teil As Integer = 1
-        text = Replace(Replace(If(text, ""), vbCrLf, vbLf), vbCr, vbLf)
+        If text Is Nothing Then text = ""
+        text = Replace(Replace(text, vbCrLf, vbLf), vbCr, vbLf)
         Dim i As Integer = 0
         While i < text.Length
             Dim code As Integer = -1
@@ -88,7 +99,7 @@ Module ExcelExport1
                 i += 2
             Else
                 ' "&&" (a literal ampersand) and the other codes are copied as they are.
-                Dim n As Integer = If(text(i) = "&"c AndAlso i + 1 < text.Length, 2, 1)
+                Dim n As Integer = IIf(text(i) = "&"c AndAlso i + 1 < text.Length, 2, 1)
                 teile(teil) &= text.Substring(i, n)
                 i += n
             End If

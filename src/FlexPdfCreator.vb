@@ -50,21 +50,21 @@ Public Class FlexPdfCreator
         dlg.DefaultExt = "pdf"
         If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
-        Dim spalten As New List(Of Integer)
+        Dim spalten() As Integer = {}
         For c As Integer = 0 To fg.Cols.Count - 1
-            If fg.Cols(c).Width > 0 Then spalten.Add(c)
+            If fg.Cols(c).Width > 0 Then Anhängen(spalten, c)
         Next
         ' Rows in blocks, one per page; the repeated header rows go in front of every later block.
-        Dim wiederholt As New List(Of Integer)
-        Dim blöcke As New List(Of List(Of Integer))
-        blöcke.Add(New List(Of Integer))
+        Dim wiederholt() As Integer = {}
+        Dim blöcke()() As Integer = {New Integer() {}}
         For r As Integer = 0 To fg.Rows.Count - 1
             If fg.Rows(r).Height <= 0 Then Continue For
-            If r < Kopfzeilen Then wiederholt.Add(r)
-            If Convert.ToString(fg.Rows(r).UserData) = "*" AndAlso blöcke(blöcke.Count - 1).Count > 0 Then
-                blöcke.Add(New List(Of Integer)(wiederholt))
+            If r < Kopfzeilen Then Anhängen(wiederholt, r)
+            If Convert.ToString(fg.Rows(r).UserData) = "*" AndAlso blöcke(blöcke.Length - 1).Length > 0 Then
+                ReDim Preserve blöcke(blöcke.Length)
+                blöcke(blöcke.Length - 1) = CType(wiederholt.Clone(), Integer())
             End If
-            blöcke(blöcke.Count - 1).Add(r)
+            Anhängen(blöcke(blöcke.Length - 1), r)
         Next
 
         Dim doc As New PdfDocument()
@@ -72,8 +72,8 @@ Public Class FlexPdfCreator
         Dim kopfSchrift As New XFont(fg.Font.Name, 10, XFontStyleEx.Bold)
         Dim fussSchrift As New XFont(fg.Font.Name, 8)
         ' A4 in points.
-        Dim seitenBreite As Double = If(Quer, 842, 595)
-        Dim seitenHöhe As Double = If(Quer, 595, 842)
+        Dim seitenBreite As Double = IIf(Quer, 842, 595)
+        Dim seitenHöhe As Double = IIf(Quer, 595, 842)
         Dim breite As Double = seitenBreite - 2 * rand
         Dim kopfHöhe As Double = Kopf.Length * 13
         Dim fussHöhe As Double = Fuss.Length * 10
@@ -81,10 +81,18 @@ Public Class FlexPdfCreator
 
         ' Grid pixels (96 per inch) to points, shrunk to fit.
         Dim maß As Double = 0.75
-        Dim tabBreite As Double = spalten.Sum(Function(c) fg.Cols(c).Width) * maß
+        Dim tabBreite As Double = 0
+        For Each c In spalten
+            tabBreite += fg.Cols(c).Width
+        Next
+        tabBreite *= maß
         If tabBreite > breite Then maß *= breite / tabBreite
         For Each b In blöcke
-            Dim blockHöhe As Double = b.Sum(Function(r) fg.Rows(r).Height) * maß
+            Dim blockHöhe As Double = 0
+            For Each r In b
+                blockHöhe += fg.Rows(r).Height
+            Next
+            blockHöhe *= maß
             If blockHöhe > höhe Then maß *= höhe / blockHöhe
         Next
         Dim schrift As New XFont(fg.Font.Name, fg.Font.SizeInPoints * maß / 0.75 * 0.9)
@@ -94,7 +102,8 @@ Public Class FlexPdfCreator
             Dim seite As PdfPage = doc.AddPage()
             seite.Width = PdfSharp.Drawing.XUnit.FromPoint(seitenBreite)
             seite.Height = PdfSharp.Drawing.XUnit.FromPoint(seitenHöhe)
-            Using gfx As XGraphics = XGraphics.FromPdfPage(seite)
+            Dim gfx As XGraphics = XGraphics.FromPdfPage(seite)
+            Try
                 Dim y As Double = rand
                 For Each z In Kopf
                     gfx.DrawString(z, kopfSchrift, XBrushes.Black, New XRect(rand, y, breite, 13), XStringFormats.TopLeft)
@@ -104,21 +113,21 @@ Public Class FlexPdfCreator
                 For Each r In b
                     Dim x As Double = rand
                     Dim h As Double = fg.Rows(r).Height * maß
-                    For k As Integer = 0 To spalten.Count - 1
+                    For k As Integer = 0 To spalten.Length - 1
                         Dim c As Integer = spalten(k)
                         Dim zelle As New XRect(x, y, fg.Cols(c).Width * maß, h)
                         ' Equal neighbours on a merging row are drawn as one cell, as the grid shows them.
-                        While fg.AllowMerging <> AllowMergingEnum.None AndAlso fg.Rows(r).AllowMerging AndAlso k + 1 < spalten.Count AndAlso fg(r, c) IsNot Nothing AndAlso Equals(fg(r, c), fg(r, spalten(k + 1)))
+                        While fg.AllowMerging <> AllowMergingEnum.None AndAlso fg.Rows(r).AllowMerging AndAlso k + 1 < spalten.Length AndAlso fg(r, c) IsNot Nothing AndAlso Equals(fg(r, c), fg(r, spalten(k + 1)))
                             k += 1
                             zelle.Width += fg.Cols(spalten(k)).Width * maß
                         End While
                         If r < fg.Rows.Fixed OrElse c < fg.Cols.Fixed Then gfx.DrawRectangle(XBrushes.LightGray, zelle)
                         gfx.DrawRectangle(New XPen(XColors.Gray, 0.5), zelle)
-                        Dim ausrichtung As TextAlignEnum = If(r < fg.Rows.Fixed, fg.Rows(r).TextAlign, fg.Cols(c).TextAlign)
+                        Dim ausrichtung As TextAlignEnum = IIf(r < fg.Rows.Fixed, fg.Rows(r).TextAlign, fg.Cols(c).TextAlign)
                         Dim wert As Object = fg(r, c)
                         Dim zustand As XGraphicsState = gfx.Save()
                         gfx.IntersectClip(zelle)
-                        gfx.DrawString(Anzeige(wert, fg.Cols(c).Format), If(r < fg.Rows.Fixed, fettSchrift, schrift), XBrushes.Black,
+                        gfx.DrawString(Anzeige(wert, fg.Cols(c).Format), CType(IIf(r < fg.Rows.Fixed, fettSchrift, schrift), XFont), XBrushes.Black,
                                        New XRect(x + 2, y, zelle.Width - 4, h), Ausrichten(ausrichtung, wert))
                         gfx.Restore(zustand)
                         x += zelle.Width
@@ -130,9 +139,16 @@ Public Class FlexPdfCreator
                     gfx.DrawString(z, fussSchrift, XBrushes.Black, New XRect(rand, y, breite, 10), XStringFormats.TopLeft)
                     y += 10
                 Next
-            End Using
+            Finally
+                gfx.Dispose()
+            End Try
         Next
         doc.Save(dlg.FileName)
+    End Sub
+
+    Private Shared Sub Anhängen(ByRef liste() As Integer, ByVal wert As Integer)
+        ReDim Preserve liste(liste.Length)
+        liste(liste.Length - 1) = wert
     End Sub
 
     ''' <summary>The cell text as the grid shows it: with the column's format, dates as short dates.</summary>
@@ -162,14 +178,14 @@ Public Class FlexPdfCreator
         Implements IFontResolver
 
         Public Function ResolveTypeface(ByVal familyName As String, ByVal bold As Boolean, ByVal italic As Boolean) As FontResolverInfo Implements IFontResolver.ResolveTypeface
-            Return New FontResolverInfo(If(bold, "Fett", "Normal"))
+            Return New FontResolverInfo(CStr(IIf(bold, "Fett", "Normal")))
         End Function
 
         Public Function GetFont(ByVal faceName As String) As Byte() Implements IFontResolver.GetFont
             Dim fett As Boolean = faceName = "Fett"
             Dim windows As String = Environment.GetFolderPath(Environment.SpecialFolder.Fonts)
-            For Each datei In {System.IO.Path.Combine(windows, If(fett, "arialbd.ttf", "arial.ttf")),
-                               If(fett, "/usr/share/fonts/truetype/dejavu/DejaVuSans-Bold.ttf", "/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf")}
+            For Each datei In {System.IO.Path.Combine(windows, CStr(IIf(fett, "arialbd.ttf", "arial.ttf"))),
+                               CStr(IIf(fett, "/usr/share/fonts/truetype/dejavu/DejaVuSans-Bold.ttf", "/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf"))}
                 If System.IO.File.Exists(datei) Then Return System.IO.File.ReadAllBytes(datei)
             Next
             Throw New System.IO.FileNotFoundException("Keine Schriftdatei für den PDF-Export gefunden.")

@@ -23,9 +23,11 @@ Module Module3
         If n < 1 Then n = 1
         If Stufen < 1 Then Stufen = 1
         Dim r As Integer = Anfang(fg, startzeile)
-        For Each t In Termine(Datum1, n, n * Stufen, 0, abstand, einheit, Enddatum, ultimo)
-            Dim b As Double = Dynamisiert(Betrag, t.Value, Delta_Euro, Delta_Proz, maxBetrag, minBetrag)
-            Zeile(fg, r, t.Key, 0, b, If(keineZahlung, 0, b), Kennung, Beschreibung)
+        Dim Terminstufen() As Integer = Nothing
+        Dim Termindaten() As Date = Termine(Datum1, n, n * Stufen, 0, abstand, einheit, Enddatum, ultimo, Terminstufen)
+        For t = 0 To Termindaten.Length - 1
+            Dim b As Double = Dynamisiert(Betrag, Terminstufen(t), Delta_Euro, Delta_Proz, maxBetrag, minBetrag)
+            Zeile(fg, r, Termindaten(t), 0, b, IIf(keineZahlung, 0, b), Kennung, Beschreibung)
         Next
         fg.Rows.Count = r
     End Sub
@@ -38,11 +40,13 @@ Module Module3
     ''' </summary>
     Public Sub Zahlungsreihe_LV(ByVal fg As C1FlexGrid, ByVal Datum1 As Date, ByVal Betrag As Double, ByVal Beschreibung As String, ByVal anzahl As Integer, ByVal abstand As Integer, ByVal einheit As Integer, ByVal Stufen As Integer, ByVal Delta_Euro As Double, ByVal Delta_Proz As Double, ByVal maxBetrag As Double, ByVal minBetrag As Double, ByVal Enddatum As String, ByVal ultimo As Byte, ByVal keineZahlung As Boolean, ByVal startzeile As Integer, ByVal Kennung As Integer, ByVal Dynamik As Integer, ByVal Kosten_Proz As Double)
         Dim r As Integer = Anfang(fg, startzeile)
-        For Each t In Termine(Datum1, anzahl, Gesamtzahl(anzahl, Stufen, Delta_Euro, Delta_Proz), Stufen, abstand, einheit, Enddatum, ultimo)
-            Dim b As Double = Dynamisiert(Betrag, t.Value, Delta_Euro, Delta_Proz, maxBetrag, minBetrag)
+        Dim Terminstufen() As Integer = Nothing
+        Dim Termindaten() As Date = Termine(Datum1, anzahl, Gesamtzahl(anzahl, Stufen, Delta_Euro, Delta_Proz), Stufen, abstand, einheit, Enddatum, ultimo, Terminstufen)
+        For t = 0 To Termindaten.Length - 1
+            Dim b As Double = Dynamisiert(Betrag, Terminstufen(t), Delta_Euro, Delta_Proz, maxBetrag, minBetrag)
             Dim k As Object = b * Kosten_Proz / 100
             runden(k, 2)
-            Zeile(fg, r, t.Key, k, b - k, b, Kennung, Beschreibung)
+            Zeile(fg, r, Termindaten(t), k, b - k, b, Kennung, Beschreibung)
         Next
         fg.Rows.Count = r
     End Sub
@@ -54,10 +58,12 @@ Module Module3
     ''' </summary>
     Public Sub Zahlungsreihe_WP(ByVal fg As C1FlexGrid, ByVal Datum1 As Date, ByVal Betrag As Double, ByVal Betrag2 As Double, ByVal Beschreibung As String, ByVal anzahl As Integer, ByVal abstand As Integer, ByVal einheit As Integer, ByVal Stufen As Integer, ByVal Delta_Euro As Double, ByVal Delta_Proz As Double, ByVal maxBetrag As Double, ByVal minBetrag As Double, ByVal Enddatum As String, ByVal ultimo As Byte, ByVal keineZahlung As Boolean, ByVal startzeile As Integer, ByVal Kennung As Integer, ByVal Dynamik As Integer, ByVal Agio As Double)
         Dim r As Integer = Anfang(fg, startzeile)
-        For Each t In Termine(Datum1, anzahl, Gesamtzahl(anzahl, Stufen, Delta_Euro, Delta_Proz), Stufen, abstand, einheit, Enddatum, ultimo)
-            Dim a As Object = Dynamisiert(Betrag2, t.Value, Delta_Euro, Delta_Proz, maxBetrag, minBetrag) / (1 + Agio / 100)
+        Dim Terminstufen() As Integer = Nothing
+        Dim Termindaten() As Date = Termine(Datum1, anzahl, Gesamtzahl(anzahl, Stufen, Delta_Euro, Delta_Proz), Stufen, abstand, einheit, Enddatum, ultimo, Terminstufen)
+        For t = 0 To Termindaten.Length - 1
+            Dim a As Object = Dynamisiert(Betrag2, Terminstufen(t), Delta_Euro, Delta_Proz, maxBetrag, minBetrag) / (1 + Agio / 100)
             runden(a, 2)
-            Zeile(fg, r, t.Key, 0, a, Dynamisiert(Betrag, t.Value, Delta_Euro, Delta_Proz, maxBetrag, minBetrag), Kennung, Beschreibung)
+            Zeile(fg, r, Termindaten(t), 0, a, Dynamisiert(Betrag, Terminstufen(t), Delta_Euro, Delta_Proz, maxBetrag, minBetrag), Kennung, Beschreibung)
         Next
         fg.Rows.Count = r
     End Sub
@@ -68,9 +74,11 @@ Module Module3
     ''' </summary>
     Public Sub Zahlungsreihe_Gebühr(ByVal fg As C1FlexGrid, ByVal Datum1 As Date, ByVal Betrag As Double, ByVal Beschreibung As String, ByVal anzahl As Integer, ByVal abstand As Integer, ByVal einheit As Integer, ByVal Stufen As Integer, ByVal Delta_Euro As Double, ByVal Delta_Proz As Double, ByVal maxBetrag As Double, ByVal minBetrag As Double, ByVal Enddatum As String, ByVal ultimo As Byte, ByVal keineZahlung As Boolean, ByVal startzeile As Integer, ByVal Kennung As Integer, ByVal Dynamik As Integer, ByVal Kosten_Proz As Double)
         Dim r As Integer = Anfang(fg, startzeile)
-        For Each t In Termine(Datum1, anzahl, Gesamtzahl(anzahl, Stufen, Delta_Euro, Delta_Proz), Stufen, abstand, einheit, Enddatum, ultimo)
-            Dim b As Double = Dynamisiert(Betrag, t.Value, Delta_Euro, Delta_Proz, maxBetrag, minBetrag)
-            Zeile(fg, r, t.Key, b, b, 0, Kennung, Beschreibung)
+        Dim Terminstufen() As Integer = Nothing
+        Dim Termindaten() As Date = Termine(Datum1, anzahl, Gesamtzahl(anzahl, Stufen, Delta_Euro, Delta_Proz), Stufen, abstand, einheit, Enddatum, ultimo, Terminstufen)
+        For t = 0 To Termindaten.Length - 1
+            Dim b As Double = Dynamisiert(Betrag, Terminstufen(t), Delta_Euro, Delta_Proz, maxBetrag, minBetrag)
+            Zeile(fg, r, Termindaten(t), b, b, 0, Kennung, Beschreibung)
         Next
         fg.Rows.Count = r
     End Sub
@@ -135,11 +143,13 @@ Module Module3
     End Function
 
     ''' <summary>
-    ''' The dates of a series with the stage of each (raised after every anzahl payments, at most
-    ''' maxStufe times unless that is 0). Gesamt payments at most; 0 runs up to Enddatum.
+    ''' The dates of a series; Terminstufen receives the stage of each (raised after every anzahl
+    ''' payments, at most maxStufe times unless that is 0). Gesamt payments at most; 0 runs up to
+    ''' Enddatum. The arrays grow 600 dates at a time.
     ''' </summary>
-    Private Function Termine(ByVal Datum1 As Date, ByVal anzahl As Integer, ByVal Gesamt As Integer, ByVal maxStufe As Integer, ByVal abstand As Integer, ByVal einheit As Integer, ByVal Enddatum As String, ByVal ultimo As Byte) As List(Of KeyValuePair(Of Date, Integer))
-        Dim l As New List(Of KeyValuePair(Of Date, Integer))
+    Private Function Termine(ByVal Datum1 As Date, ByVal anzahl As Integer, ByVal Gesamt As Integer, ByVal maxStufe As Integer, ByVal abstand As Integer, ByVal einheit As Integer, ByVal Enddatum As String, ByVal ultimo As Byte, ByRef Terminstufen() As Integer) As Date()
+        Dim Termindaten(-1) As Date
+        ReDim Terminstufen(-1)
         Dim Ende As Boolean = IsDate(Enddatum)
         If Gesamt < 1 And (Not Ende Or abstand < 1) Then Gesamt = 1
         Dim Monatsende As Boolean = ultimo = 1 And Datum1.AddDays(1).Day = 1
@@ -153,12 +163,16 @@ Module Module3
             End Select
             If Monatsende Then ultimodatum(d)
             If Ende AndAlso d > CDate(Enddatum) Then Exit Do
-            Dim s As Integer = If(anzahl > 0, k \ anzahl, 0)
+            Dim s As Integer = 0
+            If anzahl > 0 Then s = k \ anzahl
             If maxStufe > 0 And s > maxStufe Then s = maxStufe
-            l.Add(New KeyValuePair(Of Date, Integer)(d, s))
+            If k > UBound(Termindaten) Then ReDim Preserve Termindaten(k + 599), Terminstufen(k + 599)
+            Termindaten(k) = d
+            Terminstufen(k) = s
             k += 1
         Loop Until k = Gesamt
-        Return l
+        ReDim Preserve Termindaten(k - 1), Terminstufen(k - 1)
+        Return Termindaten
     End Function
 
     ''' <summary>

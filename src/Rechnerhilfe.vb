@@ -70,6 +70,6 @@ Module Rechnerhilfe
         Dim monate As Long = CLng(Math.Round(jahre * 12, MidpointRounding.AwayFromZero))
         Dim j As Long = monate \ 12
         Dim mo As Long = monate Mod 12
-        Return j & If(j = 1, " Jahr, ", " Jahre, ") & mo & If(mo = 1, " Monat", " Monate")
+        Return j & IIf(j = 1, " Jahr, ", " Jahre, ") & mo & IIf(mo = 1, " Monat", " Monate")
     End Function
 End Module
