@@ -40,6 +40,21 @@ Public Class InflationSkontoTests
                 End Sub)
     End Sub
 
+    ''' <summary>Letters in the rate are not read: leaving the field puts back the last rate, which Berechnen then uses.</summary>
+    <Fact> Public Sub Inflation_Buchstaben_im_Zins()
+        UI.Lauf(Sub()
+                    Using f As New Inflation
+                        f.Show()
+                        f.Anfvermögen.Value = 10000 : f.Anfdatum.Value = #1/15/2020# : f.Enddatum.Value = #1/15/2030#
+                        Eingabe(f.Zins, "2", f.Enddatum)
+                        Eingabe(f.Zins, "zwei", f.Enddatum)
+                        f.Berechnen.PerformClick()
+                        Assert.Equal("2", f.Zins.Text)
+                        Assert.Equal(Math.Round(10000 / 1.02 ^ 10, 2), CDbl(f.EV.Value))
+                    End Using
+                End Sub)
+    End Sub
+
     ''' <summary>The 30/360 day count under Inflation: the 31st and the end of February count as the 30th.</summary>
     <Fact> Public Sub Inflation_Zinstage_Monatsende()
         UI.Lauf(Sub()

@@ -1,7 +1,8 @@
 ' Stand-in for ComponentOne's input boxes (C1TextBox, C1DateEdit), written for this program from
 ' its callers: a TextBox whose Value is typed by DataType (dates for C1DateEdit, strings when no
 ' DataType is set). Text and Value stay in step both ways, empty text gives Value Nothing, and bad
-' input never shows a message. The designer-only settings are kept as plain properties.
+' input never shows a message: leaving a box whose text DataType can't read puts back the text of
+' its last valid value. The designer-only settings are kept as plain properties.
 Imports System.ComponentModel
 Imports System.Globalization
 Imports System.Windows.Forms
@@ -57,6 +58,7 @@ Namespace C1.Win.C1Input
 
         Private _value As Object
         Private _settingText As Boolean
+        Private _validText As String = ""
 
         Public Event ValueChanged(sender As Object, e As EventArgs)
 
@@ -96,7 +98,14 @@ Namespace C1.Win.C1Input
             MyBase.OnTextChanged(e)
         End Sub
 
+        ''' <summary>Leaving with text that DataType can't read puts back the last valid text, so Text and Value agree.</summary>
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            If _value Is Nothing AndAlso Text.Trim().Length > 0 Then Text = _validText
+            MyBase.OnLeave(e)
+        End Sub
+
         Private Sub SetValue(v As Object)
+            If v IsNot Nothing OrElse Text.Trim().Length = 0 Then _validText = Text
             If Object.Equals(v, _value) Then Return
             _value = v
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
