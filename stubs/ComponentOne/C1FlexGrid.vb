@@ -249,7 +249,7 @@ Namespace C1.Win.C1FlexGrid
                 If Double.TryParse(s, NumberStyles.Float Or NumberStyles.AllowThousands, culture, x) Then value = x Else Return s
             End If
             Try
-                If type Is GetType(String) Then Return Convert.ToString(value, culture)
+                If type Is GetType(String) Then Return If(TypeOf value Is Date, CStr(value), Convert.ToString(value, culture))
                 Return Convert.ChangeType(value, type, culture)
             Catch
                 Return value

@@ -116,7 +116,7 @@ Namespace C1.Win.C1Input
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing
             Dim t = If(DataType, GetType(String))
             Dim culture = CultureInfo.CurrentCulture
-            If t Is GetType(String) Then Return Convert.ToString(value, culture)
+            If t Is GetType(String) Then Return If(TypeOf value Is Date, CStr(value), Convert.ToString(value, culture))
             Dim s = TryCast(value, String)
             Try
                 If s IsNot Nothing Then
