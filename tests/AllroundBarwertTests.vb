@@ -377,6 +377,36 @@ Public Class AllroundBarwertTests
                 End Sub)
     End Sub
 
+    ''' <summary>Zahlungsabstand chosen from the cell's list (F2, Down to "12 jährlich", Enter) discounts as the typed "12".</summary>
+    <Fact> Public Sub Barwert_Zahlungsabstand_aus_der_Liste()
+        UI.Lauf(Sub()
+                    Using f As New BarwertRechner
+                        f.Show()
+                        f.fgB.Select(1, 1, 1, 1)
+                        Tippen(f.fgB, "010124", "-5000")
+                        f.fgB.Select(2, 1, 2, 1)
+                        Tippen(f.fgB, "1.2.2024", "430")
+                        Dim taste = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        For Each k In {Keys.F2, Keys.Down, Keys.Down, Keys.Down, Keys.Down, Keys.Enter}
+                            taste.Invoke(f.fgB, {New KeyEventArgs(k)})
+                        Next
+                        Tippen(f.fgB, "5")
+                        Assert.Equal("12 jährlich", f.fgB(2, 3))
+                        UI.Dialoge(GetType(Barwert_Abfrage)) = Sub(d)
+                                                                    CType(d, Barwert_Abfrage).Barzins.Value = 12
+                                                                    CType(d, Barwert_Abfrage).combo4.SelectedIndex = 0
+                                                                End Sub
+                        f.Berechnen.PerformClick()
+                        Dim gewählt = f.Erg_.Text
+                        f.fgB.Select(2, 3, 2, 3)
+                        Tippen(f.fgB, "12")
+                        f.Berechnen.PerformClick()
+                        Assert.Equal("5", f.fgB(2, 4))
+                        Assert.Equal(f.Erg_.Text, gewählt)
+                    End Using
+                End Sub)
+    End Sub
+
     <Fact> Public Sub Barwert_speichern_und_öffnen()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "BarwertTest.BWR")
         IO.File.Delete(datei)

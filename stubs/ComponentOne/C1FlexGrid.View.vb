@@ -2,7 +2,8 @@
 ' This part draws the visible cells (formats, styles, frozen fixed rows and columns, hidden
 ' sizes, merged equal cells on AllowMerging rows, scrollbars) and edits cells in place: the
 ' grid keeps the focus while a cell is edited, each typed key goes through KeyPressEdit, and the
-' commit raises CellChanged only on a real change.
+' commit raises CellChanged only on a real change. A column's ComboList items drop down below
+' the edit (Up/Down or a click picks one).
 Imports System.Drawing
 Imports System.Globalization
 Imports System.Windows.Forms
@@ -19,6 +20,8 @@ Namespace C1.Win.C1FlexGrid
         Private _editText As String = ""
         Private _editCaret As Integer
         Private _editDirty As Boolean
+        Private _editList As String()
+        Private _listIndex As Integer
 
         Private Sub InitView()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or
@@ -223,6 +226,29 @@ Namespace C1.Win.C1FlexGrid
             Next
             Return row >= 0 AndAlso col >= 0
         End Function
+
+        ''' <summary>The cell's place on screen; empty when it is not in view.</summary>
+        Private Function CellRect(row As Integer, col As Integer) As Rectangle
+            Dim area = CellArea(), rect As Rectangle
+            For Each r In LayoutRows(_topRow, area.Bottom)
+                If r(0) = row Then rect.Y = r(1) : rect.Height = r(2)
+            Next
+            For Each c In LayoutCols(_leftCol, area.Right)
+                If c(0) = col Then rect.X = c(1) : rect.Width = c(2)
+            Next
+            Return rect
+        End Function
+
+        ''' <summary>The open list: below the edited cell, or above it when it does not fit below.</summary>
+        Private Function ListRect() As Rectangle
+            Dim cell = CellRect(_editRow, _editCol)
+            Dim w = cell.Width, h = _editList.Length * Font.Height + 2
+            For Each t In _editList
+                w = Math.Max(w, TextRenderer.MeasureText(t, Font).Width + 6)
+            Next
+            Dim y = If(cell.Bottom + h > CellArea().Bottom AndAlso cell.Y >= h, cell.Y - h, cell.Bottom)
+            Return New Rectangle(cell.X, y, w, h)
+        End Function
 #End Region
 
 #Region "Drawing"
@@ -231,6 +257,7 @@ Namespace C1.Win.C1FlexGrid
             e.Graphics.Clear(BackColor)
             e.Graphics.SetClip(area)
             PaintCells(e.Graphics, LayoutRows(_topRow, area.Bottom), LayoutCols(_leftCol, area.Right), Point.Empty, True)
+            If _editList IsNot Nothing Then DrawList(e.Graphics)
             e.Graphics.ResetClip()
             If _vScroll.Visible AndAlso _hScroll.Visible Then
                 e.Graphics.FillRectangle(SystemBrushes.Control, area.Right, area.Bottom, ClientSize.Width - area.Right, ClientSize.Height - area.Bottom)
@@ -299,6 +326,10 @@ Namespace C1.Win.C1FlexGrid
                 g.DrawRectangle(SystemPens.Highlight, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
                 Return
             End If
+            If screen AndAlso row = _row AndAlso col = _col AndAlso ListItems(col) IsNot Nothing Then
+                ControlPaint.DrawComboButton(g, rect.Right - rect.Height, rect.Y, rect.Height, rect.Height, ButtonState.Normal)
+                inner.Width -= rect.Height
+            End If
             If text.Length = 0 Then Return
             Using sf As New StringFormat()
                 sf.LineAlignment = StringAlignment.Center
@@ -316,6 +347,17 @@ Namespace C1.Win.C1FlexGrid
                     g.DrawString(text, Font, b, inner, sf)
                 End Using
             End Using
+        End Sub
+
+        Private Sub DrawList(g As Graphics)
+            Dim box = ListRect()
+            g.FillRectangle(SystemBrushes.Window, box)
+            For i = 0 To _editList.Length - 1
+                Dim line As New Rectangle(box.X + 1, box.Y + 1 + i * Font.Height, box.Width - 2, Font.Height)
+                If i = _listIndex Then g.FillRectangle(SystemBrushes.Highlight, line)
+                TextRenderer.DrawText(g, _editList(i), Font, line, If(i = _listIndex, SystemColors.HighlightText, SystemColors.WindowText), TextFormatFlags.VerticalCenter)
+            Next
+            g.DrawRectangle(SystemPens.WindowFrame, box.X, box.Y, box.Width - 1, box.Height - 1)
         End Sub
 
         Private Function AlignmentOf(row As Integer, col As Integer) As TextAlignEnum
@@ -345,9 +387,17 @@ Namespace C1.Win.C1FlexGrid
 #Region "Mouse and keys"
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             If CanFocus AndAlso Not Focused Then Focus()
+            If _editList IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso ListRect().Contains(e.Location) Then
+                _editText = _editList(Math.Max(0, Math.Min((e.Y - ListRect().Y - 1) \ Font.Height, _editList.Length - 1)))
+                _editDirty = True
+                FinishEdit()
+                Return
+            End If
             Dim r, c As Integer
             If e.Button = MouseButtons.Left AndAlso HitTest(e.Location, r, c) AndAlso r >= _rows.Fixed AndAlso c >= _cols.Fixed Then
                 [Select](r, c, r, c)
+                ' The button at the right of a list cell opens the edit with its list.
+                If ListItems(c) IsNot Nothing AndAlso e.X >= CellRect(r, c).Right - CellRect(r, c).Height AndAlso AllowEditing AndAlso _editRow < 0 Then StartEdit(True)
             End If
             MyBase.OnMouseDown(e)
         End Sub
@@ -390,6 +440,13 @@ Namespace C1.Win.C1FlexGrid
             If _editRow < 0 Then
                 MyBase.OnKeyDown(e)
                 If e.Handled Then Return
+            End If
+            If _editList IsNot Nothing AndAlso (e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down) Then
+                ' An open list takes Up and Down: the edit shows the item moved to.
+                _listIndex = Math.Max(0, Math.Min(_listIndex + If(e.KeyCode = Keys.Down, 1, -1), _editList.Length - 1))
+                _editText = _editList(_listIndex) : _editCaret = _editText.Length : _editDirty = True
+                Invalidate() : e.Handled = True
+                Return
             End If
             Select Case e.KeyCode
                 Case Keys.Enter
@@ -522,15 +579,24 @@ Namespace C1.Win.C1FlexGrid
             _editText = If(withText, PlainText(_data(_row)(_col)), "")
             _editCaret = _editText.Length
             _editDirty = False
+            _editList = ListItems(_col)
+            If _editList IsNot Nothing Then _listIndex = Array.IndexOf(_editList, _editText)
             Invalidate()
             Return True
+        End Function
+
+        ''' <summary>The column's ComboList items; Nothing without a list or for the "..." button.</summary>
+        Private Function ListItems(col As Integer) As String()
+            Dim list = _cols(col).ComboList
+            If String.IsNullOrEmpty(list) OrElse list = "..." Then Return Nothing
+            Return list.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
         End Function
 
         ''' <summary>Ends an open edit: a changed text is stored (converted like Item) and raises CellChanged.</summary>
         Private Sub FinishEdit()
             If _editRow < 0 Then Return
             Dim r = _editRow, c = _editCol, text = _editText, dirty = _editDirty
-            _editRow = -1 : _editCol = -1
+            _editRow = -1 : _editCol = -1 : _editList = Nothing
             Invalidate()
             If Not dirty OrElse r >= _rows.Count OrElse c >= _cols.Count Then Return
             Dim old = _data(r)(c)
@@ -547,7 +613,7 @@ Namespace C1.Win.C1FlexGrid
 
         Private Sub CancelEdit()
             If _editRow < 0 Then Return
-            _editRow = -1 : _editCol = -1
+            _editRow = -1 : _editCol = -1 : _editList = Nothing
             Invalidate()
         End Sub
 #End Region

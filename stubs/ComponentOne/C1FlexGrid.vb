@@ -129,6 +129,7 @@ Namespace C1.Win.C1FlexGrid
                 If _data.Count > 0 Then _data(0)(_cols.List.IndexOf(col)) = v
             End If
             If pairs.TryGetValue("Format", v) Then col.Format = v
+            If pairs.TryGetValue("ComboList", v) Then col.ComboList = v
             If pairs.TryGetValue("DataType", v) Then col.DataType = Type.GetType(v, False, True)
             If pairs.TryGetValue("TextAlign", v) Then
                 Dim a As TextAlignEnum

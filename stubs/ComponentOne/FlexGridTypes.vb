@@ -226,6 +226,7 @@ Namespace C1.Win.C1FlexGrid
         Friend _format As String
         Friend _textAlign As TextAlignEnum = TextAlignEnum.GeneralCenter
         Friend Caption As String
+        Friend ComboList As String
         Friend Sub New(grid As C1FlexGrid)
             Me.Grid = grid
         End Sub
