@@ -393,8 +393,8 @@ Public Class AllroundBarwertTests
                         Tippen(f.fgB, "5")
                         Assert.Equal("12 jährlich", f.fgB(2, 3))
                         UI.Dialoge(GetType(Barwert_Abfrage)) = Sub(d)
-                                                                    CType(d, Barwert_Abfrage).Barzins.Value = 12
                                                                     CType(d, Barwert_Abfrage).combo4.SelectedIndex = 0
+                                                                    CType(d, Barwert_Abfrage).OK.PerformClick()
                                                                 End Sub
                         f.Berechnen.PerformClick()
                         Dim gewählt = f.Erg_.Text
