@@ -139,8 +139,8 @@ Module Kontoverwaltung
                 End Select
             Loop Until i = fg.Rows.Count - 1
             ' The last row's payment is the final balance negated, the amount that would close the
-            ' account.
-            fg(fg.Rows.Count - 1, 4) = -fg(fg.Rows.Count - 1, 24)
+            ' account, plus what is paid out on that row (column 3).
+            fg(fg.Rows.Count - 1, 4) = fg(fg.Rows.Count - 1, 3) - fg(fg.Rows.Count - 1, 24)
         Catch ex As Exception
             ' An exception ends the loop, and rows after the failing one keep their earlier
             ' values.
@@ -160,7 +160,8 @@ Module Kontoverwaltung
         End If
         ' The previous row's positive and negative sums are both credited and restarted here.
         ' Otherwise only the negative sum is credited, and positive interest keeps accumulating.
-        If Month(fg(i, 1)) = 12 Or fg(i, 27) = 1 Then 'kein Zinskapitalisierung , Gutschrift 
+        ' Column 27 is 1 ("Zinsen gutschreiben") or 2 ("Zinsen auszahlen") at every interest date.
+        If Month(fg(i, 1)) = 12 Or fg(i, 27) >= 1 Then 'kein Zinskapitalisierung , Gutschrift 
             fg(i, 20) = fg(j, 19) + fg(j, 28)
             If fg(i, 18) > 0 Then
                 fg(i, 19) = fg(i, 18)
@@ -239,6 +240,12 @@ Module Kontoverwaltung
             fg(i, 24) = fg(i - 1, 24) + fg(i, 20)
         End If   'Steu
         Runden(fg(i, 24), 2)
+        ' "Zinsen auszahlen": what the credit added to the balance leaves the account on the same
+        ' date as a withdrawal (columns 3 and 4); a debit stays on the account.
+        If fg(i, 27) = 2 And fg(i, 24) > fg(i - 1, 24) Then
+            fg(i, 3) = fg(i - 1, 24) - fg(i, 24) : Runden(fg(i, 3), 2)
+            fg(i, 4) = fg(i, 3) : fg(i, 24) = fg(i - 1, 24)
+        End If
     End Sub
     Public Sub Zinstagerechnen_Konto(ByRef fg As Object)
         ' Days run from this row's date to the next row's date. The last row pairs with itself and

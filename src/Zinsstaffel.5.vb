@@ -4,10 +4,11 @@ Partial Public Class Zinsstaffel
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Builds the account in fgErg (rows: Kennung 0 conditions from fgZins, 1 payments from fg, 2
-    ''' interest dates from Combo4 / fgVerr up to "Berechnen bis"), runs Kontoverwaltung's engine,
-    ''' copies its balance (column 24) into column 21 where ergebnisdarstellung shows it, and
-    ''' fills the result boxes.
+    ''' Builds the account in fgErg (rows: Kennung 0 conditions from fgZins with combo7's day count
+    ''' and combo9's gutschreiben/auszahlen in column 27, 1 payments from fg, 2 interest dates from
+    ''' Combo4 / fgVerr up to "Berechnen bis"), runs Kontoverwaltung's engine, copies its balance
+    ''' (column 24) into column 21 where ergebnisdarstellung shows it, and fills the result boxes
+    ''' (interest paid out counts among the Auszahlungen).
     ''' </summary>
     Private Sub Berechnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Berechnen.Click
         Dim n2 As Integer, Ende As Date, ein, aus, geb, gz, kz As Double
@@ -26,7 +27,7 @@ Partial Public Class Zinsstaffel
                     Zinsterminreihe(fgErg, CDate(fgZins(i, 1)), "Zinskonditionen", -1, CStr(fgZins(i, 1)), z, 0)
                     fgErg(z, 9) = CDbl(fgZins(i, 2)) : fgErg(z, 10) = CDbl(fgZins(i, 3)) : fgErg(z, 11) = CDbl(fgZins(i, 4)) : fgErg(z, 12) = CDbl(fgZins(i, 5)) : fgErg(z, 13) = CDbl(fgZins(i, 6)) : fgErg(z, 14) = CDbl(fgZins(i, 7))
                     If fgZins(i, 8) = True Then fgErg(z, 15) = 1 Else fgErg(z, 15) = 0
-                    fgErg(z, 25) = combo7.SelectedIndex : fgErg(z, 26) = combo7.SelectedIndex : fgErg(z, 27) = 1
+                    fgErg(z, 25) = combo7.SelectedIndex : fgErg(z, 26) = combo7.SelectedIndex : fgErg(z, 27) = 1 + combo9.SelectedIndex
                 End If
             Next i
 
@@ -57,6 +58,8 @@ Partial Public Class Zinsstaffel
                 If fgErg(i, 5) = 1 Then
                     If fgErg(i, 4) > 0 Then ein += fgErg(i, 4) Else aus += fgErg(i, 4)
                     geb += fgErg(i, 3) - fgErg(i, 4)
+                ElseIf fgErg(i, 5) = 2 Then
+                    aus += fgErg(i, 3)
                 End If
                 If fgErg(i, 18) > 0 Then gz += fgErg(i, 18) Else kz += fgErg(i, 18)
             Next i

@@ -67,6 +67,53 @@ Public Class ZinsstaffelTests
                 End Sub)
     End Sub
 
+    ''' <summary>
+    ''' "Zinsen auszahlen" against "gutschreiben": 1.000 € on 01.01.2024, 500 € on 01.07.2024, 2 %
+    ''' and from 01.07.2024 3 %, kal/kal, posted yearly, up to 31.12.2024: 9,95 + 22,50 = 32,45
+    ''' interest, credited (1.532,45) or paid out on 31.12. (1.500,00) at the same effective rate.
+    ''' With own dates 30.06. and 31.12. the 9,89 of the first half leave on 30.06., and the second
+    ''' half earns 0,05 (one day on 1.000) + 22,50 (on 1.500) alone.
+    ''' </summary>
+    <Fact> Public Sub Zinsen_auszahlen()
+        UI.Lauf(Sub()
+                    Using f As New Zinsstaffel
+                        f.Show()
+                        Zahlung(f, #1/1/2024#, 1000, 1)
+                        Zahlung(f, #7/1/2024#, 500, 1)
+                        f.TabA.SelectedIndex = 1
+                        f.Gültigkeits_Datum.Value = #1/1/2024# : f.Guthaben_Zins1.Value = 2
+                        f.Button3.PerformClick()
+                        f.Gültigkeits_Datum.Value = #7/1/2024# : f.Guthaben_Zins1.Value = 3
+                        f.Button3.PerformClick()
+                        f.Combo4.SelectedIndex = 5 : f.combo7.SelectedIndex = 1
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Kontoschluss_Datum.Value = #12/31/2024#
+                        f.Berechnen.PerformClick()
+                        Assert.Equal(1532.45, CDbl(f.Endsaldo.Value), 2)
+                        Dim rate As String = f.Erg_.Text
+                        Assert.NotEqual("", rate)
+                        f.combo9.SelectedIndex = 1
+                        f.Berechnen.PerformClick()
+                        Dim z As Integer = f.fgErg.Rows.Count - 1
+                        Assert.Equal(#12/31/2024#, CDate(f.fgErg(z, 1)))
+                        Assert.Equal(32.45, CDbl(f.fgErg(z, 20)), 2)
+                        Assert.Equal(-32.45, CDbl(f.fgErg(z, 3)), 2)
+                        Assert.Equal(1500.0, CDbl(f.fgErg(z, 21)), 2)
+                        Assert.Equal(32.45, CDbl(f.Guthabzinsen.Value), 2)
+                        Assert.Equal(-32.45, CDbl(f.Auszahlungen.Value), 2)
+                        Assert.Equal(1500.0, CDbl(f.Endsaldo.Value), 2)
+                        Assert.Equal(rate, f.Erg_.Text)
+                        f.Combo4.SelectedIndex = 7 : f.fgVerr(1, 1) = "30.06."
+                        f.Berechnen.PerformClick()
+                        Assert.Equal(#6/30/2024#, CDate(f.fgErg(3, 1)))
+                        Assert.Equal(-9.89, CDbl(f.fgErg(3, 3)), 2)
+                        Assert.Equal(1000.0, CDbl(f.fgErg(3, 21)), 2)
+                        Assert.Equal(22.55, CDbl(f.fgErg(f.fgErg.Rows.Count - 1, 20)), 2)
+                        Assert.Equal(-32.44, CDbl(f.Auszahlungen.Value), 2)
+                        Assert.Equal(1500.0, CDbl(f.Endsaldo.Value), 2)
+                    End Using
+                End Sub)
+    End Sub
+
     <Fact> Public Sub Berechnen_ohne_Zahlungen()
         UI.Lauf(Sub()
                     Using f As New Zinsstaffel
