@@ -16,7 +16,13 @@ Partial Public Class Zinsstaffel
             Call datcheck3()
             If datok = False Then Exit Sub
             Zinsstaffel_Abfrage.ShowDialog() : If abbrech = True Then Exit Sub
-            rechnen = True : Ende = CDate(Zinsstaffel_Abfrage.Kontoschluss_Datum.Value)
+            Ende = CDate(Zinsstaffel_Abfrage.Kontoschluss_Datum.Value)
+            If Ende < CDate(fg(1, 1)) Then
+                TTs.BackColor = System.Drawing.Color.FromArgb(255, 160, 122)
+                TTs.Text = "Das Datum ""Berechnen bis"" liegt vor der 1. Zahlung."
+                Exit Sub
+            End If
+            rechnen = True
             fgErg.Clear() : fgErg.Rows.Count = 1 : fgErg.Cols.Count = 29 : fgErg.Cols(1).DataType = GetType(DateTime)
 
             '****** Zinskonditionen (Kennung 0)

@@ -40,10 +40,15 @@ Public Class ZinsstaffelTests
                     Using f As New Zinsstaffel
                         Konto(f)
                         f.Combo6.SelectedIndex = 0
-                        ' Abbrechen in "Berechnen bis" stops this run only.
+                        ' Abbrechen in "Berechnen bis", or a date before the first payment, stops
+                        ' this run only.
                         Dim bis = UI.Dialoge(GetType(Zinsstaffel_Abfrage))
                         UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Abbrechen.PerformClick()
                         f.Berechnen.PerformClick()
+                        Assert.False(f.GroupBoxE.Visible)
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Kontoschluss_Datum.Value = #12/31/2023#
+                        f.Berechnen.PerformClick()
+                        Assert.Equal("Das Datum ""Berechnen bis"" liegt vor der 1. Zahlung.", f.TTs.Text)
                         Assert.False(f.GroupBoxE.Visible)
                         UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = bis
                         f.Berechnen.PerformClick()
