@@ -272,8 +272,7 @@ Partial Public Class Zinsstaffel
                 End If
                 FilePutObject(1, ia, 4)
                 FilePutObject(1, combo9.SelectedIndex, 5)
-                ' Records 6 to 29 hold rows 1 to 24 of the first column of fgVerr. Only this
-                ' routine writes records 5 onward.
+                ' Records 6 to 29 hold rows 1 to 24 of the first column of fgVerr.
                 For j = 1 To 24
                     FilePutObject(1, fgVerr.Item(j, 1), j + 5)
                 Next
@@ -310,8 +309,7 @@ Partial Public Class Zinsstaffel
                 Dim dateipfad_notiz = dateipfad & "\" & "Zinsstaffelrechner_Notiz_" & dateiname_kurz
                 fgZins.SaveGrid(dateipfad_zins, FileFormatEnum.Binary, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 FileClose(1)
-                ' Writes only records 1 to 4; records 5 onward are written by speichernunter
-                ' alone.
+                ' The same records 1 to 29 as speichernunter writes.
                 FileOpen(1, dateipfad_notiz, OpenMode.Random)
                 FilePutObject(1, Notiz.Value, 1)
                 FilePutObject(1, Combo4.SelectedIndex, 2)
@@ -324,6 +322,10 @@ Partial Public Class Zinsstaffel
                     ia = Today
                 End If
                 FilePutObject(1, ia, 4)
+                FilePutObject(1, combo9.SelectedIndex, 5)
+                For j = 1 To 24
+                    FilePutObject(1, fgVerr.Item(j, 1), j + 5)
+                Next
                 FileClose(1)
                 datenänderung = False
             Else

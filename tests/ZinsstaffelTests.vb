@@ -130,7 +130,10 @@ Public Class ZinsstaffelTests
                 End Sub)
     End Sub
 
-    ''' <summary>Own interest dates ("sonstige Termine") at the quarter ends give the same account.</summary>
+    ''' <summary>
+    ''' Own interest dates ("sonstige Termine") at the quarter ends give the same account. Datei >
+    ''' Speichern on the named file then keeps a changed "Zinsen" choice and date for a fresh form.
+    ''' </summary>
     <Fact> Public Sub Speichern_unter_und_öffnen()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "ZinsstaffelTest.ZSR")
         IO.File.Delete(datei)
@@ -155,6 +158,15 @@ Public Class ZinsstaffelTests
                         f.Berechnen.PerformClick()
                         Assert.True(f.GroupBoxE.Visible)
                         Assert.Equal(saldo, CDbl(f.Endsaldo.Value))
+                        f.combo9.SelectedIndex = 1 : f.fgVerr(2, 1) = "31.05."
+                        f.SpeichernUnterToolStripMenuItem.PerformClick()
+                    End Using
+                    Using g As New Zinsstaffel
+                        g.Show()
+                        Dateiwahl(datei)
+                        g.ÖffnenToolStripMenuItem.PerformClick()
+                        Assert.Equal(1, g.combo9.SelectedIndex)
+                        Assert.Equal("31.05.", CStr(g.fgVerr(2, 1)))
                     End Using
                 End Sub)
     End Sub
