@@ -192,6 +192,7 @@ Partial Public Class Zinsstaffel
             ' Sorting by date can move rows, so merkzeile no longer has to match the edited row.
             ' Edit mode is therefore ended below.
             Sortiergrid(fg, 1)
+            datenänderung = True
             GroupBox4.Visible = True
             Bew_Bearbeiten = False
             Button2.Text = "Hinzufügen"

@@ -132,7 +132,8 @@ Public Class ZinsstaffelTests
 
     ''' <summary>
     ''' Own interest dates ("sonstige Termine") at the quarter ends give the same account. Datei >
-    ''' Speichern on the named file then keeps a changed "Zinsen" choice and date for a fresh form.
+    ''' Speichern on the named file then keeps a changed "Zinsen" choice and date for a fresh form,
+    ''' where an added payment is a change to save.
     ''' </summary>
     <Fact> Public Sub Speichern_unter_und_öffnen()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "ZinsstaffelTest.ZSR")
@@ -167,6 +168,11 @@ Public Class ZinsstaffelTests
                         g.ÖffnenToolStripMenuItem.PerformClick()
                         Assert.Equal(1, g.combo9.SelectedIndex)
                         Assert.Equal("31.05.", CStr(g.fgVerr(2, 1)))
+                        Zahlung(g, #3/1/2024#, 100, 1)
+                        Dim vorher As Integer = UI.Meldungen.Count
+                        UI.Antworten.Enqueue(DialogResult.No)
+                        g.BeendenToolStripMenuItem.PerformClick()
+                        Assert.Equal(vorher + 1, UI.Meldungen.Count)
                     End Using
                 End Sub)
     End Sub
