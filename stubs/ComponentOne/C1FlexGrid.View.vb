@@ -387,8 +387,9 @@ Namespace C1.Win.C1FlexGrid
 #Region "Mouse and keys"
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             If CanFocus AndAlso Not Focused Then Focus()
-            If _editList IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso ListRect().Contains(e.Location) Then
-                _editText = _editList(Math.Max(0, Math.Min((e.Y - ListRect().Y - 1) \ Font.Height, _editList.Length - 1)))
+            Dim list = If(_editList Is Nothing, Rectangle.Empty, ListRect())
+            If e.Button = MouseButtons.Left AndAlso list.Contains(e.Location) Then
+                _editText = _editList(Math.Max(0, Math.Min((e.Y - list.Y - 1) \ Font.Height, _editList.Length - 1)))
                 _editDirty = True
                 FinishEdit()
                 Return
@@ -397,7 +398,8 @@ Namespace C1.Win.C1FlexGrid
             If e.Button = MouseButtons.Left AndAlso HitTest(e.Location, r, c) AndAlso r >= _rows.Fixed AndAlso c >= _cols.Fixed Then
                 [Select](r, c, r, c)
                 ' The button at the right of a list cell opens the edit with its list.
-                If ListItems(c) IsNot Nothing AndAlso e.X >= CellRect(r, c).Right - CellRect(r, c).Height AndAlso AllowEditing AndAlso _editRow < 0 Then StartEdit(True)
+                Dim cell = CellRect(r, c)
+                If ListItems(c) IsNot Nothing AndAlso e.X >= cell.Right - cell.Height AndAlso AllowEditing AndAlso _editRow < 0 Then StartEdit(True)
             End If
             MyBase.OnMouseDown(e)
         End Sub
