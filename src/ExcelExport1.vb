@@ -88,8 +88,9 @@ Module ExcelExport1
     Private Sub Kopfteile(ByVal hf As IHeaderFooter, ByVal text As String)
         Dim teile() As String = {"", "", ""}
         Dim teil As Integer = 1
-        If text Is Nothing Then text = ""
         text = Replace(Replace(text, vbCrLf, vbLf), vbCr, vbLf)
+        ' Replace gives Nothing for an empty text.
+        If text Is Nothing Then text = ""
         Dim i As Integer = 0
         While i < text.Length
             Dim code As Integer = -1
