@@ -47,6 +47,8 @@ Public Class InflationSkontoTests
                         f.Show()
                         f.Anfvermögen.Value = 10000 : f.Anfdatum.Value = #1/15/2020# : f.Enddatum.Value = #1/15/2030#
                         Eingabe(f.Zins, "2", f.Enddatum)
+                        ' Emptied first, then letters: the 2 from before the edit comes back.
+                        f.Zins.Focus() : f.Zins.Text = ""
                         Eingabe(f.Zins, "zwei", f.Enddatum)
                         f.Berechnen.PerformClick()
                         Assert.Equal("2", f.Zins.Text)

@@ -1,8 +1,8 @@
 ' Stand-in for ComponentOne's input boxes (C1TextBox, C1DateEdit), written for this program from
 ' its callers: a TextBox whose Value is typed by DataType (dates for C1DateEdit, strings when no
 ' DataType is set). Text and Value stay in step both ways, empty text gives Value Nothing, and bad
-' input never shows a message: leaving a box whose text DataType can't read puts back the text of
-' its last valid value. The designer-only settings are kept as plain properties.
+' input never shows a message: leaving a box whose text DataType can't read puts back the text it
+' held when the edit began. The designer-only settings are kept as plain properties.
 Imports System.ComponentModel
 Imports System.Globalization
 Imports System.Windows.Forms
@@ -90,6 +90,7 @@ Namespace C1.Win.C1Input
                     _settingText = False
                 End Try
                 SetValue(v)
+                _validText = Text
             End Set
         End Property
 
@@ -98,14 +99,18 @@ Namespace C1.Win.C1Input
             MyBase.OnTextChanged(e)
         End Sub
 
-        ''' <summary>Leaving with text that DataType can't read puts back the last valid text, so Text and Value agree.</summary>
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            _validText = Text
+            MyBase.OnEnter(e)
+        End Sub
+
+        ''' <summary>Leaving with text that DataType can't read puts back the text from the edit's start, so Text and Value agree.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
             If _value Is Nothing AndAlso Text.Trim().Length > 0 Then Text = _validText
             MyBase.OnLeave(e)
         End Sub
 
         Private Sub SetValue(v As Object)
-            If v IsNot Nothing OrElse Text.Trim().Length = 0 Then _validText = Text
             If Object.Equals(v, _value) Then Return
             _value = v
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
