@@ -240,11 +240,11 @@ Module Kontoverwaltung
             fg(i, 24) = fg(i - 1, 24) + fg(i, 20)
         End If   'Steu
         Runden(fg(i, 24), 2)
-        ' "Zinsen auszahlen": what the credit added to the balance leaves the account on the same
-        ' date as a withdrawal (columns 3 and 4); a debit stays on the account.
-        If fg(i, 27) = 2 And fg(i, 24) > fg(i - 1, 24) Then
-            fg(i, 3) = fg(i - 1, 24) - fg(i, 24) : Runden(fg(i, 3), 2)
-            fg(i, 4) = fg(i, 3) : fg(i, 24) = fg(i - 1, 24)
+        ' "Zinsen auszahlen": the period's credit interest (after tax) leaves the account on the
+        ' same date as a withdrawal (columns 3 and 4); its debit interest (column 28) stays on it.
+        If fg(i, 27) = 2 And fg(i, 24) > fg(i - 1, 24) + fg(j, 28) Then
+            fg(i, 3) = fg(i - 1, 24) + fg(j, 28) - fg(i, 24) : Runden(fg(i, 3), 2)
+            fg(i, 4) = fg(i, 3) : fg(i, 24) = fg(i, 24) + fg(i, 3) : Runden(fg(i, 24), 2)
         End If
     End Sub
     Public Sub Zinstagerechnen_Konto(ByRef fg As Object)

@@ -20,8 +20,9 @@ Partial Public Class Zinsstaffel
             If Ende < CDate(fg(1, 1)) Then
                 TTs.BackColor = System.Drawing.Color.FromArgb(255, 160, 122)
                 TTs.Text = "Das Datum ""Berechnen bis"" liegt vor der 1. Zahlung."
-                Exit Sub
+                ausblenden() : Exit Sub
             End If
+            TTs.Text = ""
             rechnen = True
             fgErg.Clear() : fgErg.Rows.Count = 1 : fgErg.Cols.Count = 29 : fgErg.Cols(1).DataType = GetType(DateTime)
 

@@ -46,13 +46,16 @@ Public Class ZinsstaffelTests
                         UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Abbrechen.PerformClick()
                         f.Berechnen.PerformClick()
                         Assert.False(f.GroupBoxE.Visible)
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = bis
+                        f.Berechnen.PerformClick()
+                        Assert.True(f.GroupBoxE.Visible)
                         UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Kontoschluss_Datum.Value = #12/31/2023#
                         f.Berechnen.PerformClick()
                         Assert.Equal("Das Datum ""Berechnen bis"" liegt vor der 1. Zahlung.", f.TTs.Text)
                         Assert.False(f.GroupBoxE.Visible)
                         UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = bis
                         f.Berechnen.PerformClick()
-                        Assert.True(f.GroupBoxE.Visible)
+                        Assert.Equal("", f.TTs.Text)
                         Dim gebucht As New List(Of Double)
                         For i = 1 To f.fgErg.Rows.Count - 1
                             If f.fgErg(i, 5) = 2 Then gebucht.Add(CDbl(f.fgErg(i, 20)))
@@ -115,6 +118,30 @@ Public Class ZinsstaffelTests
                         Assert.Equal(22.55, CDbl(f.fgErg(f.fgErg.Rows.Count - 1, 20)), 2)
                         Assert.Equal(-32.44, CDbl(f.Auszahlungen.Value), 2)
                         Assert.Equal(1500.0, CDbl(f.Endsaldo.Value), 2)
+                    End Using
+                    ' Credit and debit interest in one quarter: 2.000 € on 01.01.2024, 3 × −1.000 €
+                    ' monthly from 15.03., a fee of 5 € on 30.06.; 1 % / 2 % above 1.500 and 8 % /
+                    ' 12 % above 500 (from 01.07. on the whole balance), quarterly, 30/360, up to
+                    ' 30.09.: the 0,42 credit of 31.03.–15.04. leaves on 30.06., the 12,50 debit
+                    ' stays, and 1 + 89 days on −1.017,50 add 0,28 + 30,19.
+                    Using f As New Zinsstaffel
+                        f.Show()
+                        Zahlung(f, #1/1/2024#, 2000, 1)
+                        Zahlung(f, #3/15/2024#, -1000, 3)
+                        f.Check3.Checked = True : Zahlung(f, #6/30/2024#, -5, 1)
+                        f.TabA.SelectedIndex = 1
+                        For Each d In {#1/1/2024#, #7/1/2024#}
+                            f.Gültigkeits_Datum.Value = d : f.Guthaben_Zins1.Value = 1 : f.Guthaben_Zins2.Value = 2 : f.Guthabenlinie.Value = 1500
+                            f.Kredit_Zins1.Value = 8 : f.Kredit_Zins2.Value = 12 : f.Kreditlinie.Value = 500 : f.rb1.Checked = (d = #7/1/2024#)
+                            f.Button3.PerformClick()
+                        Next
+                        f.Combo4.SelectedIndex = 2 : f.combo7.SelectedIndex = 0 : f.combo9.SelectedIndex = 1
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Kontoschluss_Datum.Value = #9/30/2024#
+                        f.Berechnen.PerformClick()
+                        Dim r = Enumerable.Range(1, f.fgErg.Rows.Count - 1).First(Function(k) CDate(f.fgErg(k, 1)) = #6/30/2024# And f.fgErg(k, 5) = 2)
+                        Assert.Equal(-0.42, CDbl(f.fgErg(r, 3)), 2)
+                        Assert.Equal(-1017.5, CDbl(f.fgErg(r, 21)), 2)
+                        Assert.Equal(-1047.97, CDbl(f.Endsaldo.Value), 2)
                     End Using
                 End Sub)
     End Sub
