@@ -348,6 +348,7 @@ Partial Public Class Allround_Effektivzinsrechner
                 TTs.Text = Dateiname
                 datenänderung = False
                 abbruch = False
+                datok = True
             Else
                 ' A cancelled dialog leaves datenänderung set, so the edits still count as
                 ' unsaved.
@@ -367,12 +368,14 @@ Partial Public Class Allround_Effektivzinsrechner
 
             'TESTEN OB DATEINAME BEKANNT 
 
+            datok = False
             If Dateiname <> "" Then
 
                 ' With a known name the file is overwritten without a dialog.
                 SaveFileDialog1.FileName = Dateiname
                 fg.SaveGrid(SaveFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Excel, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                 datenänderung = False
+                datok = True
             Else : SaveFileDialog1.FileName = ""
                 speichernunter()
             End If
@@ -405,7 +408,7 @@ Partial Public Class Allround_Effektivzinsrechner
                 ' ".AER".
                 erg = Mid(erg, Len(erg) - 3, 4)
 
-                If erg <> ".AER" Then
+                If UCase(erg) <> ".AER" Then
                     TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .AER sind zulässig."
                     TTs.BackColor = Color.FromArgb(255, 160, 122)
                     Exit Sub
@@ -515,6 +518,7 @@ Partial Public Class Allround_Effektivzinsrechner
                     speichern()
                     If datok = False Then
                         e.Cancel = True
+                        Exit Sub
                     End If
                     datenänderung = False
                     Me.Close()
