@@ -228,6 +228,7 @@ Partial Public Class Allround_Effektivzinsrechner
                         ' stops when it reaches that date. fgEff gets spare rows here and is cut
                         ' to size afterwards.
                         difJr = DateDiff(DateInterval.Year, bilanzstichtag, letzesDatum) : fgEff.Rows.Count = difJr + 10 : letzesDatum = DateAdd(DateInterval.Year, difJr, bilanzstichtag)
+                        If difJr < 0 Then fgEff.Rows.Count = 10
                         If letzesDatum < CDate(fgZ(fgZ.Rows.Count - 1, 1)) Then letzesDatum = DateAdd(DateInterval.Year, 1, letzesDatum)
                         i = 0
                         Do
@@ -264,7 +265,7 @@ Partial Public Class Allround_Effektivzinsrechner
                             fgEff(i, 4) = summe2 : fgEff(i, 5) = fgEff(i, 4) + fgEff(i, 3)
 
 
-                        Loop Until bilanzstichtag = letzesDatum
+                        Loop Until bilanzstichtag >= letzesDatum
 
                         fgEff.Cols(0).Width = 0 : fgEff.Cols(1).Width = 120 : fgEff.Cols(2).Width = 120
                         fgEff.Cols(3).Width = 120 : fgEff.Cols(4).Width = 120 : fgEff.Cols(5).Width = 120 : fgEff.Width = 625
@@ -289,8 +290,9 @@ Partial Public Class Allround_Effektivzinsrechner
             Next i
 
         Catch ex As Exception
-            ' Any error ends the calculation and resets the display without a message.
+            ' Any error ends the calculation, resets the display and shows the error message.
             rechnen = False : Call ausblenden()
+            MsgBox(ex.Message, , "Berechnen")
         End Try
 
     End Sub
