@@ -133,9 +133,13 @@ Module Kontoverwaltung
                         gültigerZinssatz_Konto(fg)
                         Zinstagerechnen_Konto(fg)
                         Zinsenrechnen_Konto(fg)
-                        ' This overrides the running positive sum set in Konto2_Konto, so the next
-                        ' row starts from this row's interest alone.
-                        fg(i, 19) = fg(i, 18)
+                        ' This row's interest is added to the sums that Konto2_Konto carried
+                        ' forward or restarted.
+                        If fg(i, 18) > 0 Then
+                            fg(i, 19) = fg(i, 19) + fg(i, 18)
+                        Else
+                            fg(i, 28) = fg(i, 28) + fg(i, 18)
+                        End If
                 End Select
             Loop Until i = fg.Rows.Count - 1
             ' The last row's payment is the final balance negated, the amount that would close the
@@ -163,20 +167,12 @@ Module Kontoverwaltung
         ' Column 27 is 1 ("Zinsen gutschreiben") or 2 ("Zinsen auszahlen") at every interest date.
         If Month(fg(i, 1)) = 12 Or fg(i, 27) >= 1 Then 'kein Zinskapitalisierung , Gutschrift 
             fg(i, 20) = fg(j, 19) + fg(j, 28)
-            If fg(i, 18) > 0 Then
-                fg(i, 19) = fg(i, 18)
-                fg(i, 28) = 0
-            Else
-                fg(i, 28) = fg(i, 18)
-                fg(i, 19) = 0
-            End If
+            fg(i, 19) = 0
+            fg(i, 28) = 0
         Else
             fg(i, 20) = fg(j, 28)
-            If fg(i, 18) > 0 Then
-                fg(i, 19) = fg(j, 19) + fg(i, 18)
-            Else
-                fg(i, 28) = fg(i, 18)
-            End If
+            fg(i, 19) = fg(j, 19)
+            fg(i, 28) = 0
         End If
         Runden(fg(i, 20), 2) 'neuer Wert
         If Steu = True Then 'Zinsbesteuerung_Konto
@@ -397,6 +393,10 @@ Module Kontoverwaltung
     Public Sub kumulierteZinsenrechnen_Konto(ByRef fg As Object)
         If Not i = 1 Then
             j = i - 1
+        Else
+            fg(i, 19) = 0
+            fg(i, 28) = 0
+            j = i
         End If
         If fg(i, 18) > 0 Then
             fg(i, 19) = fg(j, 19) + fg(i, 18)
