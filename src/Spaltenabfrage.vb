@@ -1,10 +1,11 @@
 Public Class Spaltenabfrage
     ''' <summary>
-    ''' Read by the caller once the dialog closes. Only Abbrechen sets it True.
+    ''' Read by the caller once the dialog closes. Load sets it True; only confirming sets it False.
     ''' </summary>
     Public Abbruch As Boolean
 
     Private Sub Spaltenabfrage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Abbruch = True
         Me.Label1.Text = "Importmangel: " & vbCr & "Beim Import konnten die Spalten Zahlungsdatum und Zahlungen" & vbCr & "bzw. Soll-Umsätze und Haben-Umsätze nicht eindeutig zugeordnet werden"
         ' This raises C4_SelectedIndexChanged, so C3 and the labels start in two-column mode.
         Me.C4.SelectedIndex = 0
