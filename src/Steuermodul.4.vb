@@ -88,7 +88,7 @@ Partial Module Steuermodul
                     Invest = 0
                 End If
                 geldzufluss = 0
-                For z = merkindex To fg.rows.count - 1
+                For z = merkindex To i
                     If Year(fg(z, 1)) > Next_Fondsumschichtungsjahr Then Exit For
                     Invest = Invest + fg(z, 4)
                     geldzufluss = geldzufluss + fg(z, 20) - fg(z, 23) - fg(z, 26) - fg(z, 27) - fg(z, 28)
