@@ -100,9 +100,9 @@ Partial Module Steuermodul
                     End If
                 Else
                     j += 1
-                    ' The finished year is labelled as the current row's year minus one. The label
-                    ' matches the summed year only when the year after it has rows.
-                    fgJ(j, 1) = Year(fg(i, 1)) - 1
+                    ' The finished year is labelled with the year that was summed, even when the
+                    ' next row belongs to a later year than the one that follows it.
+                    fgJ(j, 1) = iJahr
                     fgJ(j, 2) = Gebühr
                     fgJ(j, 3) = Betrag
                     fgJ(j, 4) = Zahlung
@@ -234,7 +234,7 @@ Partial Module Steuermodul
                     End If
                 Else
                     j += 1
-                    fgJ(j, 1) = Year(fg(i, 1)) - 1
+                    fgJ(j, 1) = iJahr
                     fgJ(j, 2) = JahrBeitragsSumme
                     fgJ(j, 3) = JahrZahlbetrag
                     fgJ(j, 4) = JahrKostenSumme
