@@ -27,7 +27,7 @@ Partial Module Steuermodul
                 ' If the start date already lies past Enddatum, the series is cut off at
                 ' startzeile and no row is written.
                 If Datum1 > CDate(Enddatum) Then
-                    fg.Rows.Count = startzeile
+                    fg.Rows.Count = startzeile + 1
                     Exit Sub
                 End If
             End If
@@ -113,6 +113,10 @@ Partial Module Steuermodul
                     fg(i + startzeile, 11) = Guthabenlinie
                     fg(i + startzeile, 12) = Kreditzins1
                     fg(i + startzeile, 15) = Limitindex
+                    If i >= anzahl Then
+                        fg.Rows.Count = i + startzeile + 1
+                        Exit Do
+                    End If
                 End If
             Else
                 fg(i + startzeile, 1) = Old_Datum1
