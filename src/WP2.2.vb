@@ -36,7 +36,11 @@ Partial Public Class WP2
 			' Notiz also runs through this handler, so the 0 put into an empty box above is taken
 			' back out for the note field.
 			If Notiz.Text = "0" Then Notiz.Text = ""
-			If CDbl(wertalt) <> CDbl(tb.Text) Then datenänderung = True : Ausblenden()
+			If tb Is Notiz Then
+				If wertalt <> tb.Text Then datenänderung = True : Ausblenden()
+			ElseIf CDbl(wertalt) <> CDbl(tb.Text) Then
+				datenänderung = True : Ausblenden()
+			End If
 		Catch ex As Exception
 			TTs.Text = "Fehler: " + ex.Message
 		End Try
@@ -60,6 +64,7 @@ Partial Public Class WP2
         Try
             tb = CType(sender, TextBox)
             If tb.Text = "" Then tb.Text = 0
+            If tb.Text = "0" Then tb.Text = ""
             If wertalt <> tb.Text Then datenänderung = True : Ausblenden()
         Catch ex As Exception
             TTs.Text = "Fehler: " + ex.Message
@@ -213,7 +218,7 @@ Partial Public Class WP2
                     speichern()
                     ' A save that did not set datok cancels the close, leaving the form open with
                     ' its inputs.
-                    If datok = False Then e.Cancel = True
+                    If datok = False Then e.Cancel = True : Exit Sub
                     datenänderung = False : Me.Close()
                 End If
             End If
@@ -272,6 +277,7 @@ Partial Public Class WP2
                 datV = verzeichnis + "\Ratenkredit_fgVA_" + kurzname
                 fgzins.SaveGrid(datzins, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 fgV.SaveGrid(datV, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
+                datok = True
 
             Else : abbruch = True
                 Exit Sub
@@ -283,6 +289,7 @@ Partial Public Class WP2
 
     Private Sub speichern()
         Try
+            datok = False
             ' With no file chosen yet, saving falls through to the Save As dialog.
             If Dateiname <> "" Then
                 Eingabedaten()
@@ -296,8 +303,9 @@ Partial Public Class WP2
                 verzeichnis = IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 datzins = verzeichnis + "\Ratenkredit_ZinsA_" + kurzname
                 datV = verzeichnis + "\Ratenkredit_fgVA_" + kurzname
-                fgzins.SaveGrid(datzins, FileFormatEnum.TextComma, FileFlags.AsDisplayed)
+                fgzins.SaveGrid(datzins, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 fgV.SaveGrid(datV, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
+                datok = True
             Else
                 ' The name is cleared so the dialog does not open with a name left over from an
                 ' earlier use.
