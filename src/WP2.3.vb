@@ -323,7 +323,7 @@ Partial Public Class WP2
             For i = 1 To 3
                fgzins(zeile, i) = ""
             Next
-            Dim cr As CellRange = fgzins.GetCellRange(fgzins.Row, 1, fgzins.Row, fgzins.Cols.Count - 1)
+            Dim cr As CellRange = fgzins.GetCellRange(zeile, 1, zeile, fgzins.Cols.Count - 1)
             cr.Style = fgzins.Styles("white")
             Call sortiergrid(fgzins, 1)
             ' The saved position is restored after the sort, so it may now point at a different
