@@ -250,8 +250,8 @@ Partial Public Class WP2
                 ' fgEff is cleared first so effzinsglobal refills it without leftover cells.
                 fgEff.Clear()
                 effzinsglobal(fgX, 3, fgEff, effektivzins, existiert)
-                ' Only the summary view is rebuilt, because it shows effektivzins.
-                If Combo5.SelectedIndex = 4 Then
+                ' The effective-interest and summary views are rebuilt, because they show fgEff and effektivzins.
+                If Combo5.SelectedIndex = 3 Or Combo5.SelectedIndex = 4 Then
                     ergebnisdarstellung()
                 End If
             End If
@@ -326,9 +326,12 @@ Partial Public Class WP2
 
             ElseIf Combo5.SelectedIndex = 4 Then
 
-                fgG.Rows(2).DataType = GetType(Date)
-                fgG.Rows(3).DataType = GetType(Date)
-                fgG.Rows(9).DataType = GetType(Date)
+                For r As Integer = 1 To fgG.Rows.Count - 1
+                    Select Case Convert.ToString(fgG(r, 1))
+                        Case "am", "Erste Sparrate", "Anlage-Ende"
+                            fgG.Rows(r).DataType = GetType(Date)
+                    End Select
+                Next
                 Excel_Export(fgG, Excel_Speicherort, True)
 
             End If
