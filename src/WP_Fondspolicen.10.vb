@@ -94,7 +94,7 @@ Partial Public Class WP_Fondspolicen
     Private Sub fgV_Zeilenscheck()
         Dim r As C1.Win.C1FlexGrid.CellRange
         Try
-            datok = False
+            datok = True
             For i = 1 To fgV.Rows.Count - 1
                 hi3 = 0
                 For j = 1 To fgV.Cols.Count - 1
