@@ -47,7 +47,7 @@ Partial Public Class WP_Fondspolicen
             ' The empty-to-zero default above also reaches the note field, so a "0" there is
             ' cleared again. A note typed as "0" is cleared too.
             If Notiz.Text = "0" Then Notiz.Text = ""
-            If CDbl(wertalt) <> CDbl(tb.Text) Then
+            If (tb Is Notiz AndAlso wertalt <> tb.Text) OrElse (tb IsNot Notiz AndAlso CDbl(wertalt) <> CDbl(tb.Text)) Then
                 datenänderung = True
                 Ausblenden()
             End If
