@@ -258,9 +258,11 @@ Partial Public Class WP_Fondspolicen
                 ElseIf reply = MsgBoxResult.Yes Then
                     'speichern
                     speichern()
-                    ' When datok is False the close is cancelled and the form stays open, even
-                    ' though Close is called again below.
-                    If datok = False Then e.Cancel = True
+                    ' When datok is False the close is cancelled and the form stays open.
+                    If datok = False Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     datenänderung = False
                     Me.Close()
                 End If
@@ -339,6 +341,7 @@ Partial Public Class WP_Fondspolicen
                 ' Written as comma-separated text in the system's default ANSI code page.
                 fgzins.SaveGrid(Pfadname, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 fgV.SaveGrid(Titel, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
+                datok = True
             Else
                 ' abbruch tells callers that the dialog was cancelled and nothing was written.
                 abbruch = True
@@ -353,6 +356,7 @@ Partial Public Class WP_Fondspolicen
         'Speicher-Prozedur für Eingabedaten, Berechnungsdaten, ZinsA und fgV
         '**************************************************************************************
         Try
+            datok = False
             ' With no file chosen yet, saving falls through to the Save As dialog.
             If Dateiname <> "" Then
                 Eingabedaten()
@@ -370,11 +374,13 @@ Partial Public Class WP_Fondspolicen
                 Titel = Pfadvolltext & "\Ratenkredit_fgVA_" & Name
                 fgzins.SaveGrid(Pfadname, FileFormatEnum.TextComma, FileFlags.AsDisplayed)
                 fgV.SaveGrid(Titel, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
+                datok = True
             Else
                 SaveFileDialog1.FileName = ""
                 speichernunter()
             End If
         Catch ex As Exception
+            datenänderung = True
             TTs.Text = "Fehler: " & ex.Message
         End Try
 
