@@ -289,7 +289,7 @@ Partial Public Class WP_Fondspolicen
                 ' result do not remain.
                 fgEff.Clear()
                 effzinsglobal(fgX, 3, fgEff, effektivzins, existiert)
-                If Combo5.SelectedIndex = 4 Then
+                If Combo5.SelectedIndex = 2 Or Combo5.SelectedIndex = 3 Then
                     ergebnisdarstellung()
                 End If
             End If
