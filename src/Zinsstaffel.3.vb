@@ -292,9 +292,9 @@ Partial Public Class Zinsstaffel
                 rLighting.Style = fg.Styles("white")
             End If
             Bew_Bearbeiten = True
-            ' The header row holds "Datum" and so is never empty, which is why row 0 must be
-            ' caught inside this branch.
-            If fg(fg.Row, 1) <> "" Then
+            ' The header row holds "Datum" and so is never empty, which is why row 0 is
+            ' excluded in this condition and handled like an empty row.
+            If fg.Row > 0 AndAlso fg(fg.Row, 1) <> "" Then
                 If fg.Row = 0 Then Exit Sub
                 merkzeile = fg.Row
                 Bew_Bearbeiten = True
