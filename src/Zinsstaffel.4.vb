@@ -155,10 +155,16 @@ Partial Public Class Zinsstaffel
             If Guthabenlinie.Value = 0 Then
                 reply = MsgBox("Achtung !: Die Guthabenlinie beträgt ´0´ . Somit kommt allein der Guthabenzins2 zur Anwendung." _
                 , MsgBoxStyle.OkCancel, "Hinweis")
+                If reply = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End If
             If Kreditlinie.Value = 0 Then
                 reply = MsgBox("Achtung !: Die Kreditlinie beträgt ´0´ . Somit kommt allein der Kreditzins 2 zur Anwendung." _
                                 , MsgBoxStyle.OkCancel, "Hinweis")
+                If reply = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End If
 
 
