@@ -245,8 +245,6 @@ Partial Public Class Zinsstaffel
                     fgK.Select(0, 0, 0, 0)
                     oStyl = fgK.Styles.Add("Rechts")
                     oStyl.TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.RightCenter
-                    rg = fgK.GetCellRange(1, 2, fgK.Rows.Count - 1, fgK.Cols.Count - 1)
-                    rg.Style = fgK.Styles("Rechts")
 
                     fgErg.Location = New Point(10000, 10000)
                     fgK.Location = New Point(9, 50)
@@ -302,25 +300,27 @@ Partial Public Class Zinsstaffel
                     fgK(i, 2) = Combo6.Text
                     i = i + 1
                     fgK(i, 1) = "Einzahlungen"
-                    fgK(i, 2) = Format(Einzahlungen.Value, "###,##.00")
+                    fgK(i, 2) = Format(Einzahlungen.Value, "###,##0.00")
                     i = i + 1
                     fgK(i, 1) = "Auszahlungen"
-                    fgK(i, 2) = Format(Auszahlungen.Value, "###,##.00")
+                    fgK(i, 2) = Format(Auszahlungen.Value, "###,##0.00")
                     i = i + 1
                     fgK(i, 1) = "Bankgebühr-/Gutschrift"
-                    fgK(i, 2) = Format(Bankgeb.Value, "###,##.00")
+                    fgK(i, 2) = Format(Bankgeb.Value, "###,##0.00")
                     i = i + 1
                     fgK(i, 1) = "Guthabenzinsen"
-                    fgK(i, 2) = Format(Guthabzinsen.Value, "###,##.00")
+                    fgK(i, 2) = Format(Guthabzinsen.Value, "###,##0.00")
                     i = i + 1
                     fgK(i, 1) = "Kreditzinsen"
-                    fgK(i, 2) = Format(Kreditzinsen.Value, "###,##.00")
+                    fgK(i, 2) = Format(Kreditzinsen.Value, "###,##0.00")
                     i = i + 1
                     fgK(i, 1) = "Endsaldo"
-                    fgK(i, 2) = Format(Endsaldo.Value, "###,##.00")
+                    fgK(i, 2) = Format(Endsaldo.Value, "###,##0.00")
                     i = i + 1
                     ' Endsaldo sits at row i - 1, so this keeps exactly one empty row after it.
                     fgK.Rows.Count = i + 1
+                    rg = fgK.GetCellRange(1, 2, fgK.Rows.Count - 1, fgK.Cols.Count - 1)
+                    rg.Style = fgK.Styles("Rechts")
             End Select
         Catch exc As Exception
             ' Errors are shown to the user and not rethrown. The layout may stay half arranged.
