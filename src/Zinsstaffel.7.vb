@@ -287,7 +287,7 @@ Partial Public Class Zinsstaffel
             ' restyled white below.
             fgVerr(R, 1) = ""
             Dim rng As CellRange
-            rng = fgVerr.GetCellRange(fgVerr.Row, 1, fgVerr.Row, fgVerr.Cols.Count - 1)
+            rng = fgVerr.GetCellRange(R, 1, R, fgVerr.Cols.Count - 1)
             rng.Style = fgVerr.Styles("white")
             sortiergrid_Kurzdatum(fgVerr, 1)
             ' Put the cursor back at the row and column saved before the selection change.
