@@ -25,7 +25,7 @@ Partial Public Class Zinsstaffel
                 ' in.
                 Dateierweiterung = Mid(Dateierweiterung, Len(Dateierweiterung) - 3, 4)
 
-                If Dateierweiterung <> ".ZSR" Then
+                If UCase(CStr(Dateierweiterung)) <> ".ZSR" Then
                     TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .ZSR sind zulässig."
                     TTs.BackColor = Color.FromArgb(255, 160, 122)
                     Exit Sub
@@ -38,8 +38,6 @@ Partial Public Class Zinsstaffel
                     ' Both grids are read with the same format and flag values and with the system
                     ' ANSI code page (Encoding.Default). Umlauts come through intact only if the
                     ' file was written with that encoding.
-                    fg.LoadGrid(OpenFileDialog1.FileName, CType(3, FileFormatEnum), CType(8, FileFlags), System.Text.Encoding.Default)
-
                     Dim Pfad As String = Path.GetDirectoryName(OpenFileDialog1.FileName)     '     ....\Temp
                     Dim FileName As String = Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)   ' Beispiel
                     ' Rates and notes sit in companion files beside the .ZSR, named by a prefix
@@ -50,9 +48,10 @@ Partial Public Class Zinsstaffel
                     Dateiname_Notizen = Pfad & "\Zinsstaffelrechner_Notiz_" & FileName
 
                     ' A missing or unreadable rate file throws into the outer Catch. That skips
-                    ' the notes and leaves Dateiname and the title on the previous project, while
-                    ' fg already holds the new payments.
+                    ' the notes and leaves Dateiname and the title on the previous project; fg is
+                    ' loaded only after it, so the payments also stay on the previous project.
                     fgZins.LoadGrid(Dateiname_Zinsen, CType(3, FileFormatEnum), CType(8, FileFlags), System.Text.Encoding.Default)
+                    fg.LoadGrid(OpenFileDialog1.FileName, CType(3, FileFormatEnum), CType(8, FileFlags), System.Text.Encoding.Default)
 
                     ' Errors in the note file are swallowed, so a missing or short note file still
                     ' opens the project. Fields not yet read keep the values set by leeren.
@@ -91,6 +90,7 @@ Partial Public Class Zinsstaffel
                         FileClose(1)
 
                     Catch
+                        FileClose(1)
                     End Try
                     ' This is set only after both grids have loaded, so the title and status line
                     ' switch to the new file only on success.
