@@ -405,10 +405,10 @@ Public Class BarwertRechner
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
                 Dim x As Object
                 x = OpenFileDialog1.FileName
-                ' Takes the last four characters, compared case-sensitively. For "C:\a.BWR"
-                ' (length 8), Mid from 5 gives ".BWR", while "a.bwr" is rejected.
+                ' Takes the last four characters. For "C:\a.BWR" (length 8), Mid from 5 gives
+                ' ".BWR". UCase makes the check case-insensitive.
                 x = Mid(x, Len(x) - 3, 4)
-                If x <> ".BWR" Then
+                If UCase(x) <> ".BWR" Then
                     TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .BWR sind zulässig."
                     TTs.BackColor = Color.FromArgb(255, 160, 122)
                     Exit Sub

@@ -282,10 +282,9 @@ Public Class Inflation
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 dateityp = OpenFileDialog1.FileName
-                ' Compares the last four characters case-sensitively, so a name ending in ".irb"
-                ' is rejected.
+                ' Compares the last four characters; UCase makes the check case-insensitive.
                 dateityp = Mid(dateityp, Len(dateityp) - 3, 4)
-                If dateityp <> ".IRB" Then
+                If UCase(dateityp) <> ".IRB" Then
                     TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .IRB sind zulässig."
                     TTs.BackColor = Color.FromArgb(255, 160, 122)
                     Exit Sub

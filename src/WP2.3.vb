@@ -13,7 +13,7 @@ Partial Public Class WP2
             ' Takes the last four characters of the chosen name, e.g. "Plan.RSE" gives ".RSE"; any
             ' other ending stops the load before any field is touched.
             result = Mid(result, Len(result) - 3, 4)
-            If result <> ".RSE" Then
+            If UCase(result) <> ".RSE" Then
                TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .RSE sind zulässig."
                TTs.BackColor = System.Drawing.Color.LightSalmon
                Exit Sub

@@ -12,10 +12,9 @@ Partial Public Class WP_Fondspolicen
                 Dim abschnitt As Object
                 abschnitt = OpenFileDialog1.FileName
                 ' The dialog filter only suggests .RSE, since a typed name can still have another
-                ' ending. This compares the last four characters of the path exactly, so ".rse" in
-                ' lower case is rejected too.
+                ' ending. This compares the last four characters of the path, in any case.
                 abschnitt = Mid(abschnitt, Len(abschnitt) - 3, 4) ' Welche Datei soll geöffnet werden?
-                If abschnitt <> ".RSE" Then
+                If UCase(abschnitt) <> ".RSE" Then
                     TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .RSE sind zulässig."
                     TTs.BackColor = Color.FromArgb(255, 160, 122)
                     Exit Sub
