@@ -25,7 +25,7 @@ Partial Public Class Zinsstaffel
                 ' in.
                 Dateierweiterung = Mid(Dateierweiterung, Len(Dateierweiterung) - 3, 4)
 
-                If UCase(CStr(Dateierweiterung)) <> ".ZSR" Then
+                If UCase(Dateierweiterung) <> ".ZSR" Then
                     TTs.Text = "Kein zulässiger Dateityp. Nur Dateien mit der Endung .ZSR sind zulässig."
                     TTs.BackColor = Color.FromArgb(255, 160, 122)
                     Exit Sub
