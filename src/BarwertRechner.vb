@@ -350,6 +350,7 @@ Public Class BarwertRechner
     End Sub
     Private Sub speichern()
         Try
+            datok = False
             ' With a known file name, the file is overwritten without a dialog. Otherwise Save As
             ' is shown.
             If Dateiname <> "" Then
@@ -365,11 +366,13 @@ Public Class BarwertRechner
                 FileOpen(1, Dateibezeichnung, OpenMode.Random)
                 FilePutObject(1, Notiz.Text, 1)
                 FileClose(1)
+                datok = True
             Else
                 SaveFileDialog1.FileName = ""
                 speichernunter()
             End If
         Catch ex As Exception
+            datenänderung = True
             TTs.Text = "Fehler: " & ex.Message
         End Try
     End Sub
@@ -390,6 +393,7 @@ Public Class BarwertRechner
                 FileOpen(1, Dateibezeichnung, OpenMode.Random)
                 FilePutObject(1, Notiz.Text, 1)
                 FileClose(1)
+                datok = True
             Else
                 ' abbruch records a cancelled dialog. The grid and the note are then not written.
                 abbruch = True
@@ -754,9 +758,8 @@ Public Class BarwertRechner
                     Me.Close()
                 ElseIf msg = MsgBoxResult.Yes Then
                     speichern()
-                    ' datok False (set only when ausblenden fails) keeps the form open after a
-                    ' Yes.
-                    If datok = False Then e.Cancel = True
+                    ' A save that fails or is cancelled leaves datok False and keeps the form open.
+                    If datok = False Then e.Cancel = True : Exit Sub
                     datenänderung = False
                     Me.Close()
                 End If

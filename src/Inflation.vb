@@ -173,7 +173,7 @@ Public Class Inflation
                     Me.Close()
                 ElseIf messageboxvbyesno = MsgBoxResult.Yes Then
                     speichern()
-                    If datok = False Then e.Cancel = True
+                    If datok = False Then e.Cancel = True : Exit Sub
                     datenänderung = False
                     Me.Close()
                 End If
@@ -224,6 +224,7 @@ Public Class Inflation
                 abbruch = False
                 Dim path As String = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 Dim basisname As String = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
+                datok = True
             Else
                 ' Records that the dialog was cancelled and nothing was written.
                 abbruch = True
@@ -236,6 +237,7 @@ Public Class Inflation
     End Sub
     Private Sub speichern()
         Try
+            datok = False
             ' Without a remembered file name, saving goes through the Save As dialog, which opens
             ' with an empty name.
             If Dateiname <> "" Then
@@ -247,6 +249,7 @@ Public Class Inflation
                 Dim basisname As String = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
                 Dim Datei_Verwaltung_Steuer As String = path & "\Ratenkredit_ZinsEA_" & basisname
                 Dim Datei_Verwaltung_FgV As String = path & "\Ratenkredit_fgVEA_" & basisname
+                datok = True
             Else
                 SaveFileDialog1.FileName = ""
                 speichernunter()

@@ -93,6 +93,7 @@ Public Class SkontoRechner
                     speichern()
                     If datok = False Then
                         e.Cancel = True
+                        Exit Sub
                     End If
                     datenänderung = False
                     Me.Close()
@@ -137,6 +138,7 @@ Public Class SkontoRechner
                 TTs.Text = Dateiname
                 datenänderung = False
                 abbruch = False
+                datok = True
             Else
                 abbruch = True
             End If
@@ -146,12 +148,14 @@ Public Class SkontoRechner
     End Sub
     Private Sub speichern()
         Try
+            datok = False
             ' Without a file name, saving falls back to Save As with an empty suggested name.
             If Dateiname <> "" Then
                 Eingabedaten()
                 SaveFileDialog1.FileName = Dateiname
                 EG.SaveGrid(SaveFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
                 datenänderung = False
+                datok = True
             Else
                 SaveFileDialog1.FileName = ""
                 speichernunter()

@@ -286,6 +286,7 @@ Partial Public Class Zinsstaffel
                 TTs.Text = Dateiname
                 datenänderung = False
                 abbruch = False
+                datok = True
             Else
                 ' A cancelled dialog sets abbruch so callers can tell that nothing was saved.
                 abbruch = True
@@ -297,6 +298,7 @@ Partial Public Class Zinsstaffel
 
     Private Sub speichern()
         Try
+            datok = False
             TabA.Focus()
             TabA.SelectedIndex = 0
             If Dateiname <> "" Then
@@ -328,6 +330,7 @@ Partial Public Class Zinsstaffel
                 Next
                 FileClose(1)
                 datenänderung = False
+                datok = True
             Else
                 ' Starts the dialog with an empty name before asking for a new file.
                 SaveFileDialog1.FileName = ""
@@ -355,7 +358,7 @@ Partial Public Class Zinsstaffel
                         If antwort = MsgBoxResult.Yes Then
                             speichern()
                             ' A failed save cancels the close, so nothing is lost.
-                            If datok = False Then e.Cancel = True
+                            If datok = False Then e.Cancel = True : Exit Sub
                             datenänderung = False
                             Me.Close()
                         End If
