@@ -313,6 +313,7 @@ Partial Public Class WP2
                 speichernunter()
             End If
         Catch ex As Exception
+            datenänderung = True
             TTs.Text = "Fehler: " + ex.Message
         End Try
     End Sub

@@ -372,7 +372,7 @@ Partial Public Class WP_Fondspolicen
                 Name = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
                 Pfadname = Pfadvolltext & "\Ratenkredit_ZinsA_" & Name
                 Titel = Pfadvolltext & "\Ratenkredit_fgVA_" & Name
-                fgzins.SaveGrid(Pfadname, FileFormatEnum.TextComma, FileFlags.AsDisplayed)
+                fgzins.SaveGrid(Pfadname, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 fgV.SaveGrid(Titel, FileFormatEnum.TextComma, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 datok = True
             Else
