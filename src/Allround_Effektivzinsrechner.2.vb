@@ -153,6 +153,7 @@ Partial Public Class Allround_Effektivzinsrechner
             If tb.Text = "" Then
                 tb.Text = 0
             End If
+            If tb.Text = "0" Then tb.Text = ""
 
             If wertalt <> tb.Text Then
                 datenänderung = True

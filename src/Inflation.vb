@@ -70,13 +70,14 @@ Public Class Inflation
     End Sub
 
     ''' <summary>
-    ''' This is also bound to Leave, so both date handlers run on every leave. This one turns empty
-    ''' text into 0 first.
+    ''' This is also bound to Leave, so both date handlers run on every leave. A cleared date stays
+    ''' empty here.
     ''' </summary>
     Private Sub TextBox_lostfocus_Datum(ByVal sender As Object, ByVal e As System.EventArgs) Handles Anfdatum.Leave, Enddatum.Leave
         Try
             tb = sender
             If tb.Text = "" Then tb.Text = 0
+            If tb.Text = "0" Then tb.Text = ""
             If wertalt <> tb.Text Then
                 datenänderung = True
                 Ausblenden()

@@ -17,13 +17,12 @@ Partial Public Class WP_Fondspolicen
         '**************************************************************************************
         Try
             tb = CType(sender, TextBox)
-            ' An empty field becomes "0", so the value is always a number string and CDbl below
-            ' does not fail on empty input.
+            ' The "0" given to an empty field is taken back out, so a cleared date stays empty.
             If tb.Text = "" Then tb.Text = CStr(0)
+            If tb.Text = "0" Then tb.Text = ""
 
 
-            ' Compares the text against the snapshot taken in TextBox_gotfocus. An empty field
-            ' that was turned into "0" counts as a change if the snapshot was empty.
+            ' Compares the text against the snapshot taken in TextBox_gotfocus.
             If wertalt <> tb.Text Then
                 datenänderung = True
                 Ausblenden()

@@ -114,6 +114,7 @@ Partial Public Class Zinsstaffel
         Try
             tb = CType(sender, TextBox)
             If tb.Text = "" Then tb.Text = 0
+            If tb.Text = "0" Then tb.Text = ""
             If wertalt <> tb.Text Then
                 datenänderung = True
                 ausblenden()
