@@ -22,7 +22,8 @@ Partial Module Steuermodul
     End Sub
 
     Public Sub kumulierteZinsenrechnen_WP(ByRef fg, ByVal x)
-        If i <> 1 Then j = i - 1
+        ' The first row starts both sums from its own interest; j may still point at a later row.
+        If i <> 1 Then j = i - 1 Else j = i : fg(i, 19) = 0 : fg(i, 32) = 0
         fg(i, 19) = fg(j, 19) + fg(i, 18) : fg(i, 32) = fg(j, 32) + fg(i, 31) 'kumulierte Zinsen plus laufende Zinsen
     End Sub
 
