@@ -297,8 +297,8 @@ Partial Public Class WP2
 
     Private Sub fgV_Zeilenscheck()
         Try
-            ' datok stays False on every path of this check.
-            datok = False
+            ' datok stays True only when every row passes.
+            datok = True
             ' i and j are module fields, shared with other routines that loop on i.
             For i = 1 To fgV.Rows.Count - 1
                 hi3 = 0
