@@ -347,7 +347,7 @@ Partial Public Class Zinsstaffel
                 rLighting.Style = fgZins.Styles("white")
             End If
             ZinsBew_Bearbeiten = True
-            If fgZins(fgZins.Row, 1) <> "" Then
+            If fgZins.Row > 0 AndAlso fgZins(fgZins.Row, 1) <> "" Then
                 If fgZins.Row = 0 Then Exit Sub
                 zins_merkzeile = fgZins.Row
                 ZinsBew_Bearbeiten = True
