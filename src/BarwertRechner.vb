@@ -441,6 +441,7 @@ Public Class BarwertRechner
                 ausblenden()
             End If
         Catch ex As Exception
+            FileClose(1)
             TTs.Text = "Fehler: " & ex.Message
         End Try
         KeyPreview = True
