@@ -249,6 +249,13 @@ Public Class AllroundBarwertTests
                         Assert.Equal(-521.1, CDbl(f.fgEff(2, 5)), 2)
                         Assert.Equal(#12/31/2030#, CDate(f.fgEff(8, 1)))
                         Assert.Equal(0, CDbl(f.fgEff(8, 2)), 2)
+                        ' A date more than a year after the last payment gives that one row.
+                        Berechnen(f, Sub(d)
+                                         d.rb6.Checked = True : d.combo5.SelectedIndex = 0
+                                         d.Barzins_B.Value = 10 : d.BilanzStichtag.Value = #12/31/2032#
+                                     End Sub)
+                        Assert.Equal(1, f.fgEff.Rows.Count - 1)
+                        Assert.Equal(#12/31/2032#, CDate(f.fgEff(1, 1)))
                     End Using
                 End Sub)
     End Sub
@@ -269,7 +276,9 @@ Public Class AllroundBarwertTests
     ''' <summary>The series list, a dynamised one included, comes back from the .AER file and gives the same result.</summary>
     <Fact> Public Sub Allround_speichern_und_öffnen()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "AllroundTest.AER")
+        Dim klein As String = IO.Path.Combine(IO.Path.GetTempPath(), "AllroundKlein.aer")
         IO.File.Delete(datei)
+        IO.File.Delete(klein)
         UI.Lauf(Sub()
                     Using f = Kredit()
                         f.check1.Checked = True
@@ -289,6 +298,13 @@ Public Class AllroundBarwertTests
                         Assert.Equal(ergebnis, f.Erg_.Text)
                         Assert.Equal(18, zeilen)
                         Assert.Equal(zeilen, f.fgEff.Rows.Count)
+                        ' An extension in lower case opens too.
+                        Dateiwahl(klein)
+                        f.SpeichernUnterToolStripMenuItem1.PerformClick()
+                        f.NeuToolStripMenuItem.PerformClick()
+                        Dateiwahl(klein)
+                        f.ÖffnenToolStripMenuItem.PerformClick()
+                        Assert.Equal("Ja", f.fg(3, 9))
                     End Using
                 End Sub)
     End Sub
@@ -325,9 +341,13 @@ Public Class AllroundBarwertTests
                     Assert.Equal("01.02.2024", f.fg(1, 1))
                     Assert.Equal("01.05.2024", f.fg(2, 1))
                     Dim vorher As Integer = UI.Meldungen.Count
+                    ' Yes with a cancelled save dialog keeps the form open.
+                    UI.Antworten.Enqueue(DialogResult.Yes)
+                    f.Close()
+                    Assert.True(f.Visible)
                     UI.Antworten.Enqueue(DialogResult.No)
                     f.Close()
-                    Assert.Equal(vorher + 1, UI.Meldungen.Count)
+                    Assert.Equal(vorher + 2, UI.Meldungen.Count)
                     Assert.True(f.IsDisposed)
                 End Sub)
     End Sub

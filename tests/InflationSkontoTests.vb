@@ -126,10 +126,14 @@ Public Class InflationSkontoTests
                     UI.Antworten.Enqueue(DialogResult.Cancel)
                     f.Close()
                     Assert.True(f.Visible)
+                    ' Yes with a cancelled save dialog keeps the form open too.
+                    UI.Antworten.Enqueue(DialogResult.Yes)
+                    f.Close()
+                    Assert.True(f.Visible)
                     UI.Antworten.Enqueue(DialogResult.No)
                     f.Close()
                     Assert.True(f.IsDisposed)
-                    Assert.Equal(vorher + 2, UI.Meldungen.Count)
+                    Assert.Equal(vorher + 3, UI.Meldungen.Count)
                 End Sub)
     End Sub
 

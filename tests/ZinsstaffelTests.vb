@@ -71,6 +71,8 @@ Public Class ZinsstaffelTests
                         Assert.Equal("2,0169 %", f.Erg_.Text)
                         f.Combo8.SelectedIndex = 5
                         Assert.Contains(Enumerable.Range(0, f.fgK.Rows.Count).Select(Function(r) CStr(f.fgK(r, 1))), Function(t) t = "Endsaldo")
+                        Dim gebühr = Enumerable.Range(0, f.fgK.Rows.Count).First(Function(r) CStr(f.fgK(r, 1)) = "Bankgebühr-/Gutschrift")
+                        Assert.Equal("0,00", CStr(f.fgK(gebühr, 2)))
                     End Using
                 End Sub)
     End Sub
@@ -142,6 +144,23 @@ Public Class ZinsstaffelTests
                         Assert.Equal(-0.42, CDbl(f.fgErg(r, 3)), 2)
                         Assert.Equal(-1017.5, CDbl(f.fgErg(r, 21)), 2)
                         Assert.Equal(-1047.97, CDbl(f.Endsaldo.Value), 2)
+                    End Using
+                    ' Debit before credit in one quarter: −1.000 € on 01.01.2024, 3.000 € on 30.04.,
+                    ' 12 % credit and debit interest, quarterly, 30/360: on 30.06. the 39,41 credit
+                    ' of 30.04.–30.06. leaves and the 10,30 debit of 31.03.–30.04. stays.
+                    Using f As New Zinsstaffel
+                        f.Show()
+                        Zahlung(f, #1/1/2024#, -1000, 1)
+                        Zahlung(f, #4/30/2024#, 3000, 1)
+                        f.TabA.SelectedIndex = 1
+                        f.Gültigkeits_Datum.Value = #1/1/2024# : f.Guthaben_Zins1.Value = 12 : f.Kredit_Zins1.Value = 12
+                        f.Button3.PerformClick()
+                        f.Combo4.SelectedIndex = 2 : f.combo7.SelectedIndex = 0 : f.combo9.SelectedIndex = 1
+                        UI.Dialoge(GetType(Zinsstaffel_Abfrage)) = Sub(d) CType(d, Zinsstaffel_Abfrage).Kontoschluss_Datum.Value = #9/30/2024#
+                        f.Berechnen.PerformClick()
+                        Dim r = Enumerable.Range(1, f.fgErg.Rows.Count - 1).First(Function(k) CDate(f.fgErg(k, 1)) = #6/30/2024# And f.fgErg(k, 5) = 2)
+                        Assert.Equal(-39.41, CDbl(f.fgErg(r, 3)), 2)
+                        Assert.Equal(1960.03, CDbl(f.fgErg(r, 21)), 2)
                     End Using
                 End Sub)
     End Sub
