@@ -33,7 +33,7 @@ Public Class AllroundBarwertTests
         f.Button2.PerformClick()
     End Sub
 
-    ''' <summary>Issue 7's loan at half size (inside the trial limit): -5.000 on 01.01.2024, 12 x 430 monthly from 01.02.2024.</summary>
+    ''' <summary>A loan inside the trial limit: -5.000 on 01.01.2024, 12 x 430 monthly from 01.02.2024.</summary>
     Private Shared Function Kredit() As Allround_Effektivzinsrechner
         Dim f As New Allround_Effektivzinsrechner
         f.Show()
