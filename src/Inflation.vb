@@ -215,7 +215,7 @@ Public Class Inflation
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The format and flags must match the LoadGrid call in öffnen, or the file will
                 ' not read back.
-                EG.SaveGrid(SaveFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
+                EG.SaveGrid(SaveFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Binary, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                 ' The name is remembered so later saves via speichern write to this file without a
                 ' dialog.
                 Dateiname = SaveFileDialog1.FileName
@@ -244,7 +244,7 @@ Public Class Inflation
             If Dateiname <> "" Then
                 Eingabedaten()
                 SaveFileDialog1.FileName = Dateiname
-                EG.SaveGrid(SaveFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
+                EG.SaveGrid(SaveFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Binary, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                 datenänderung = False
                 Dim path As String = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 Dim basisname As String = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
@@ -294,7 +294,7 @@ Public Class Inflation
                     Exit Sub
                 Else
                     TTs.BackColor = Color.Empty
-                    EG.LoadGrid(OpenFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
+                    EG.LoadGrid(OpenFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Binary, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                     Dateiname = OpenFileDialog1.FileName
                     Me.Text = "Inflationsentwertung" & Programmname & "     " & Dateiname
                     TTs.Text = Dateiname
@@ -343,7 +343,7 @@ Public Class Inflation
             Notiz.Value = ""
             ' Any exception from this load is discarded so the reset still finishes.
             Try
-                fgV.LoadGrid(dateiVerwaltung_Steuern, CType(0, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags), System.Text.Encoding.Default)
+                fgV.LoadGrid(dateiVerwaltung_Steuern, C1.Win.C1FlexGrid.FileFormatEnum.TextComma, C1.Win.C1FlexGrid.FileFlags.AsDisplayed, System.Text.Encoding.Default)
             Catch
             End Try
             'Bitmap Anzeigen

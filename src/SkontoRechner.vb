@@ -132,7 +132,7 @@ Public Class SkontoRechner
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 ' LoadGrid in öffnen uses the same format and flag values. Changing them here
                 ' breaks reopening saved files.
-                EG.SaveGrid(SaveFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
+                EG.SaveGrid(SaveFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Binary, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                 Dateiname = SaveFileDialog1.FileName
                 Me.Text = "Skonto" & Programmname & "     " & Dateiname
                 TTs.Text = Dateiname
@@ -153,7 +153,7 @@ Public Class SkontoRechner
             If Dateiname <> "" Then
                 Eingabedaten()
                 SaveFileDialog1.FileName = Dateiname
-                EG.SaveGrid(SaveFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
+                EG.SaveGrid(SaveFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Binary, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                 datenänderung = False
                 datok = True
             Else
@@ -197,7 +197,7 @@ Public Class SkontoRechner
                 Else
                     TTs.BackColor = Color.Empty
                 End If
-                EG.LoadGrid(OpenFileDialog1.FileName, CType(3, C1.Win.C1FlexGrid.FileFormatEnum), CType(8, C1.Win.C1FlexGrid.FileFlags))
+                EG.LoadGrid(OpenFileDialog1.FileName, C1.Win.C1FlexGrid.FileFormatEnum.Binary, C1.Win.C1FlexGrid.FileFlags.AsDisplayed)
                 Dateiname = OpenFileDialog1.FileName
                 Me.Text = "Skonto" & Programmname & "     " & Dateiname
                 TTs.Text = Dateiname

@@ -50,8 +50,8 @@ Partial Public Class Zinsstaffel
                     ' A missing or unreadable rate file throws into the outer Catch. That skips
                     ' the notes and leaves Dateiname and the title on the previous project; fg is
                     ' loaded only after it, so the payments also stay on the previous project.
-                    fgZins.LoadGrid(Dateiname_Zinsen, CType(3, FileFormatEnum), CType(8, FileFlags), System.Text.Encoding.Default)
-                    fg.LoadGrid(OpenFileDialog1.FileName, CType(3, FileFormatEnum), CType(8, FileFlags), System.Text.Encoding.Default)
+                    fgZins.LoadGrid(Dateiname_Zinsen, FileFormatEnum.Binary, FileFlags.AsDisplayed, System.Text.Encoding.Default)
+                    fg.LoadGrid(OpenFileDialog1.FileName, FileFormatEnum.Binary, FileFlags.AsDisplayed, System.Text.Encoding.Default)
 
                     ' Errors in the note file are swallowed, so a missing or short note file still
                     ' opens the project. Fields not yet read keep the values set by leeren.
