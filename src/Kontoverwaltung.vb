@@ -26,7 +26,6 @@ Module Kontoverwaltung
     Dim merkjahr As Int16
     Dim StSatz As Double
     Dim Restfreibetrag As Double
-    Dim Test As Object
     Dim fak As UInt16
     Public Sub zinsstaffelrechnen_Konto(ByRef fg As C1.Win.C1FlexGrid.C1FlexGrid, ByVal fgV As C1.Win.C1FlexGrid.C1FlexGrid, ByVal Steu As Boolean)
         Try
@@ -184,8 +183,6 @@ Module Kontoverwaltung
                 ' not after the booking year. Settings rows are therefore expected in ascending
                 ' year order.
                 Do While z >= 1
-                    Test = fg(i, 1)
-                    Test = fgV(z, 1)
                     If IsDate(fg(i, 1)) And Len(fgV(z, 1)) >= 4 Then
                         If Year(fg(i, 1)) >= fgV(z, 1) Then
                             If fgV(z, 3) = "Grundtarif" Then

@@ -5,7 +5,6 @@ Imports System.Math
 Imports C1.Win.C1FlexGrid
 
 Partial Module Steuermodul
-    Dim Test As Object
 
     Public Sub zinsstaffelrechnen_St(ByRef fg As C1FlexGrid, ByVal fgV As C1FlexGrid, ByVal x As Byte, ByVal Steu As Boolean)
         Try
@@ -141,8 +140,6 @@ Partial Module Steuermodul
                 ' Scans the settings grid from the bottom up and takes the first row whose year is
                 ' not after the booking year.
                 Do Until z < 1
-                    Test = fg(i, 1)
-                    Test = fgV(z, 1)
                     If IsDate(fg(i, 1)) And Len(fgV(z, 1)) >= 4 Then
                         If Year(fg(i, 1)) >= fgV(z, 1) Then
                             'Grundtarif oder Splittingtarif
