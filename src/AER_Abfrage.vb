@@ -12,7 +12,7 @@ Public Class AER_Abfrage
 
     Private Sub AER_Abfrage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         OKay = False
-        ' Lets the form see Enter before the focused control does, so Form1_Keydown can replace
+        ' Lets the form see Enter before the focused control does, so AER_Abfrage_KeyDown can replace
         ' it.
         Me.KeyPreview = True
         Me.Cursor = Cursors.Default 'normaler Mauszeiger
@@ -127,7 +127,7 @@ Public Class AER_Abfrage
 
     End Sub
 
-    Private Sub Form1_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub AER_Abfrage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'Return-Taste deaktivieren
         If e.KeyCode = Keys.Enter Then
             ' Enter moves focus to the next control like Tab, and the key is marked handled so it
@@ -137,7 +137,7 @@ Public Class AER_Abfrage
         End If
     End Sub
 
-    Private Sub Form1_formclosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AER_Abfrage_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' FormClosing runs for every close path, including the window's X button. Only the OK path
         ' leaves abbrech False for the caller.
         If OKay = False Then 'X gewählt statt OK oder Abbrechen

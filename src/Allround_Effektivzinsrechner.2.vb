@@ -500,7 +500,7 @@ Partial Public Class Allround_Effektivzinsrechner
 
 
 #Region "Änderungscheck vor Close Side"
-    Private Sub Form1_formclosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Allround_Effektivzinsrechner_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ToolStrip1.Focus()
             If datenänderung = True Then

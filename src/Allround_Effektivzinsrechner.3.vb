@@ -12,7 +12,7 @@ Partial Public Class Allround_Effektivzinsrechner
             Cursor = Cursors.Default
             HelpProvider1.HelpNamespace = My.Application.Info.DirectoryPath + "\Geldanlage.chm"
 
-            ' Needed so Form1_Keydown sees Enter before the focused control does.
+            ' Needed so Allround_Effektivzinsrechner_KeyDown sees Enter before the focused control does.
             KeyPreview = True
             fg.Clear()
             fgEff.Clear()
@@ -82,7 +82,7 @@ Partial Public Class Allround_Effektivzinsrechner
         End Try
     End Sub
 
-    Private Sub Form1_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Allround_Effektivzinsrechner_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves focus to the next control like Tab. This only reaches the form because
             ' KeyPreview is set in the Load handler.

@@ -745,7 +745,7 @@ Public Class BarwertRechner
         Me.Close()
     End Sub
 
-    Private Sub Form1_formclosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub BarwertRechner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             If datenänderung = True Then
                 Dim msg

@@ -139,7 +139,7 @@ Public Class Inflation
 
     ''' <summary>
     ''' KeyPreview is switched off on the notes tab (index 1). That way Enter in the multiline Notiz
-    ''' inserts a line break instead of being turned into Tab by Form1_Keydown.
+    ''' inserts a line break instead of being turned into Tab by Inflation_KeyDown.
     ''' </summary>
     Private Sub tabA_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabA.Click
         Try
@@ -158,7 +158,7 @@ Public Class Inflation
         TTs.BackColor = Color.Empty
     End Sub
 
-    Private Sub Form1_formclosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub Inflation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' Moving focus to the tool strip runs the current field's Leave handler. A last edit
             ' that was not yet recorded therefore still sets datenänderung before the check.
@@ -376,7 +376,7 @@ Public Class Inflation
         leeren()
     End Sub
 
-    Private Sub Ratensparen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Inflation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Cursor = Cursors.Default
             ' F1 help, from both the HelpProvider and the Hilfe menu, reads Geldanlage.chm from
@@ -447,7 +447,7 @@ Public Class Inflation
     ''' This only fires while KeyPreview is on. Enter then moves focus to the next control, the same
     ''' as Tab.
     ''' </summary>
-    Private Sub Form1_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Inflation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             ProcessTabKey(True)
             e.Handled = True

@@ -63,7 +63,7 @@ Public Class SkontoRechner
     Private Sub tabA_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabA.Click
         Try
             ' On the Notizen tab (index 1), KeyPreview is off. Enter then reaches the multiline
-            ' Notiz instead of being turned into Tab by Form1_Keydown.
+            ' Notiz instead of being turned into Tab by SkontoRechner_KeyDown.
             KeyPreview = True
             If TabA.SelectedIndex = 1 Then KeyPreview = False
         Catch ex As Exception
@@ -74,7 +74,7 @@ Public Class SkontoRechner
         TTs.Text = ""
         TTs.BackColor = Color.Empty
     End Sub
-    Private Sub Form1_formclosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub SkontoRechner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' Moving focus away first lets the current input's Leave/LostFocus run, so
             ' datenänderung is up to date before the check.
@@ -268,7 +268,7 @@ Public Class SkontoRechner
         Änderungscheck()
         leeren()
     End Sub
-    Private Sub Ratensparen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SkontoRechner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Cursor = Cursors.Default
 
@@ -331,7 +331,7 @@ Public Class SkontoRechner
             MsgBox("Fehler: " & ex.Message)
         End Try
     End Sub
-    Private Sub Form1_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub SkontoRechner_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves to the next control like Tab. This only fires while KeyPreview is on.
             ProcessTabKey(True)

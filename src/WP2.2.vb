@@ -199,7 +199,7 @@ Partial Public Class WP2
     ''' Focusing the tool strip first makes the active input raise its Leave and LostFocus handlers,
     ''' so an edit still in progress sets datenänderung before the check below.
     ''' </summary>
-    Private Sub Form1_formclosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
+    Private Sub WP2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
      Handles Me.FormClosing
         Try
             ToolStrip1.Focus()

@@ -219,7 +219,7 @@ Partial Public Class WP2
       leeren()
    End Sub
 
-   Private Sub Ratensparen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+   Private Sub WP2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
       Try
          Modulname = "Fonds"

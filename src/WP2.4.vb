@@ -29,7 +29,7 @@ Partial Public Class WP2
     End Sub
 
     Private Sub fgzins_gotfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fgzins.GotFocus
-        ' While the grid has focus, Enter must reach the grid editor instead of Form1_Keydown,
+        ' While the grid has focus, Enter must reach the grid editor instead of WP2_KeyDown,
         ' which would turn it into a Tab.
         KeyPreview = False
     End Sub
@@ -94,7 +94,7 @@ Partial Public Class WP2
         End Try
     End Sub
 
-    Private Sub Form1_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub WP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Try
             ' Only fires while KeyPreview is True, so Enter moves on like Tab.
             If e.KeyCode = Keys.Enter Then

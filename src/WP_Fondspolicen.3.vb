@@ -229,7 +229,7 @@ Partial Public Class WP_Fondspolicen
 #End Region
 
 #Region "Programmklammerung"
-    Private Sub Form1_formclosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub WP_Fondspolicen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '**************************************************************************************
         'Programm Form 1 - schließen
         '**************************************************************************************

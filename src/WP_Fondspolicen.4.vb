@@ -226,7 +226,7 @@ Partial Public Class WP_Fondspolicen
         leeren()
     End Sub
 
-    Private Sub Ratensparen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WP_Fondspolicen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Must be set before leeren, which builds the window title from Modulname.
             Modulname = "Fondspolicen"

@@ -163,7 +163,7 @@ Partial Public Class WP_Fondspolicen
     ''' <summary>
     ''' This only sees keys from child controls while KeyPreview is on.
     ''' </summary>
-    Private Sub Form1_Keydown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub WP_Fondspolicen_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
                 ProcessTabKey(True)

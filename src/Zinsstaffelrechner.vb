@@ -236,7 +236,7 @@ Partial Public Class Zinsstaffel
             ElseIf TabA.SelectedIndex() = 2 Then
                 fgVerr.Select(0, 0, 0, 0)
             ElseIf TabA.SelectedIndex() = 3 Then
-                ' Turning KeyPreview off on the note tab stops Form1_Keydown from turning Enter
+                ' Turning KeyPreview off on the note tab stops Zinsstaffel_KeyDown from turning Enter
                 ' into a move to the next control, so Enter reaches the note field.
                 KeyPreview = False
             End If
@@ -261,7 +261,7 @@ Partial Public Class Zinsstaffel
         End Try
 
     End Sub
-    Private Sub Allround_Effektivzinsrechner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Zinsstaffel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Cursor = Cursors.Default
 
@@ -417,7 +417,7 @@ Partial Public Class Zinsstaffel
         End Try
 
     End Sub
-    Private Sub Form1_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Zinsstaffel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Enter from child controls arrives here only while KeyPreview is True. Handled keeps the
         ' focused control from also getting this KeyDown.
         If e.KeyCode = Keys.Return Then
