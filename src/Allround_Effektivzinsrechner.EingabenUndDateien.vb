@@ -150,9 +150,6 @@ Partial Public Class Allround_Effektivzinsrechner
     Private Sub TextBox_lostfocus_Datum(ByVal sender As Object, ByVal e As System.EventArgs) Handles Begdatum.LostFocus
         Try
             tb = sender
-            If tb.Text = "" Then
-                tb.Text = 0
-            End If
             If tb.Text = "0" Then tb.Text = ""
 
             If wertalt <> tb.Text Then

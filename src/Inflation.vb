@@ -76,7 +76,6 @@ Public Class Inflation
     Private Sub TextBox_lostfocus_Datum(ByVal sender As Object, ByVal e As System.EventArgs) Handles Anfdatum.Leave, Enddatum.Leave
         Try
             tb = sender
-            If tb.Text = "" Then tb.Text = 0
             If tb.Text = "0" Then tb.Text = ""
             If wertalt <> tb.Text Then
                 datenänderung = True

@@ -63,7 +63,6 @@ Partial Public Class WP2
     Handles ratdatum1.LostFocus, Einmaldatum.LostFocus, Kursdatum.LostFocus, Enddatum.LostFocus
         Try
             tb = CType(sender, TextBox)
-            If tb.Text = "" Then tb.Text = 0
             If tb.Text = "0" Then tb.Text = ""
             If wertalt <> tb.Text Then datenänderung = True : Ausblenden()
         Catch ex As Exception

@@ -17,8 +17,7 @@ Partial Public Class WP_Fondspolicen
         '**************************************************************************************
         Try
             tb = CType(sender, TextBox)
-            ' The "0" given to an empty field is taken back out, so a cleared date stays empty.
-            If tb.Text = "" Then tb.Text = CStr(0)
+            ' A date field left holding just "0" is emptied; an empty one stays empty.
             If tb.Text = "0" Then tb.Text = ""
 
 

@@ -113,7 +113,6 @@ Partial Public Class Zinsstaffel
     Private Sub TextBox_lostfocus_Datum(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Begdatum.LostFocus, Gültigkeits_Datum.LostFocus
         Try
             tb = CType(sender, TextBox)
-            If tb.Text = "" Then tb.Text = 0
             If tb.Text = "0" Then tb.Text = ""
             If wertalt <> tb.Text Then
                 datenänderung = True
