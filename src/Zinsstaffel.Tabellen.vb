@@ -295,7 +295,6 @@ Partial Public Class Zinsstaffel
             ' The header row holds "Datum" and so is never empty, which is why row 0 is
             ' excluded in this condition and handled like an empty row.
             If fg.Row > 0 AndAlso fg(fg.Row, 1) <> "" Then
-                If fg.Row = 0 Then Exit Sub
                 merkzeile = fg.Row
                 Bew_Bearbeiten = True
                 Begdatum.Value = fg(fg.Row, 1)
@@ -348,7 +347,6 @@ Partial Public Class Zinsstaffel
             End If
             ZinsBew_Bearbeiten = True
             If fgZins.Row > 0 AndAlso fgZins(fgZins.Row, 1) <> "" Then
-                If fgZins.Row = 0 Then Exit Sub
                 zins_merkzeile = fgZins.Row
                 ZinsBew_Bearbeiten = True
                 Gültigkeits_Datum.Text = fgZins(fgZins.Row, 1)
