@@ -52,6 +52,8 @@ Public Class BarwertRechner
                 r.Style = fgB.Styles("white")
                 sortiergrid(fgB, 1)
                 editieren = True
+                ausblenden()
+                datenänderung = True
             End If
         Catch ex As Exception
             TTs.Text = "Fehler: " & ex.Message
@@ -363,7 +365,7 @@ Public Class BarwertRechner
                 ' The note is kept beside the grid file as "Barwertrechner_Notiz_<name>" without
                 ' extension, written as record 1. öffnen reads back the same name.
                 Dateibezeichnung = Pfad & "\Barwertrechner" & "_" & "Notiz" & "_" & Dateiname_S
-                FileOpen(1, Dateibezeichnung, OpenMode.Random)
+                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
                 FilePutObject(1, Notiz.Text, 1)
                 FileClose(1)
                 datok = True
@@ -390,7 +392,7 @@ Public Class BarwertRechner
                 Pfad = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 Dateiname_S = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
                 Dateibezeichnung = Pfad & "\Barwertrechner" & "_" & "Notiz" & "_" & Dateiname_S
-                FileOpen(1, Dateibezeichnung, OpenMode.Random)
+                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
                 FilePutObject(1, Notiz.Text, 1)
                 FileClose(1)
                 datok = True
@@ -428,7 +430,7 @@ Public Class BarwertRechner
                 Pfad = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
                 Dateiname_S = System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
                 Dateibezeichnung = Pfad & "\Barwertrechner" & "_" & "Notiz" & "_" & Dateiname_S
-                FileOpen(1, Dateibezeichnung, OpenMode.Random)
+                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
                 ' The tab icon shows whether the loaded note is non-empty.
                 FileGetObject(1, Notiz.Value, 1)
                 FileClose(1)
@@ -468,12 +470,15 @@ Public Class BarwertRechner
     End Sub
 
     Private Sub ÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripMenuItem.Click
+        Änderungscheck()
+        If datenänderung = True Then Exit Sub
         öffnen()
         ausblenden()
     End Sub
 
     Private Sub NeuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NeuToolStripMenuItem.Click
         Änderungscheck()
+        If datenänderung = True Then Exit Sub
         leeren()
         ausblenden()
     End Sub
@@ -515,6 +520,7 @@ Public Class BarwertRechner
 
     Private Sub ToolStripButtonNeu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonNeu.Click
         Änderungscheck()
+        If datenänderung = True Then Exit Sub
         leeren()
         ausblenden()
     End Sub
@@ -777,8 +783,8 @@ Public Class BarwertRechner
             ToolStrip1.Focus()
             If datenänderung = True Then
                 Dim msg
-                ' Only Yes and No are offered. Callers clear the data afterwards whatever is
-                ' answered.
+                ' Only Yes and No are offered. A save that fails or is cancelled leaves
+                ' datenänderung set, and the callers then stop.
                 msg = MsgBox("Nicht gespeicherte Daten gehen beim Beenden oder Wechsel innerhalb des Programms verloren." & Chr(13) & "Wir empfehlen Ihnen Ihre Eingaben zu speichern." & Chr(13) & Chr(13) & "Möchten Sie nun speichern ?", MsgBoxStyle.YesNo, "Speichern")
                 If msg = MsgBoxResult.No Then
                     datenänderung = False

@@ -72,6 +72,11 @@ Public Class AllroundBarwertTests
         Next
     End Sub
 
+    ''' <summary>Presses a key on the grid as the user does.</summary>
+    Private Shared Sub Taste(ByVal g As C1FlexGrid, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyEventArgs(k)})
+    End Sub
+
     ''' <summary>The loan in the present-value grid: -5.000 once on 01.01.2024, 430 every month, 12 times, from 01.02.2024.</summary>
     Private Shared Sub Zahlungen(ByVal f As BarwertRechner)
         f.fgB.Select(1, 1, 1, 1)
@@ -393,6 +398,11 @@ Public Class AllroundBarwertTests
                         Assert.Equal(-149.829575, CDbl(f.fgEff(13, 8)), 5)
                         Assert.True(f.ErgBox.Visible)
                         Assert.True(f.DruckenToolStripMenuItem.Enabled)
+                        ' Delete on a row hides the result like any other edit.
+                        f.fgB.Select(2, 1, 2, 1)
+                        Taste(f.fgB, Keys.Delete)
+                        Assert.False(f.ErgBox.Visible)
+                        Assert.False(f.DruckenToolStripMenuItem.Enabled)
                     End Using
                 End Sub)
     End Sub
@@ -435,19 +445,36 @@ Public Class AllroundBarwertTests
                     Using f As New BarwertRechner
                         f.Show()
                         Zahlungen(f)
-                        f.Notiz.Value = "Kredit Autohaus"
+                        ' New, Yes and a cancelled save dialog: the payments stay.
+                        UI.Antworten.Enqueue(DialogResult.Yes)
+                        f.ToolStripButtonNeu.PerformClick()
+                        Assert.Equal("01.02.2024", f.fgB(2, 1))
+                        ' A note longer than a 128-byte record.
+                        Dim notiz As String = "Kredit Autohaus" & New String("."c, 200)
+                        f.Notiz.Value = notiz
                         Dateiwahl(datei)
                         f.SpeichernUnterToolStripMenuItem1.PerformClick()
                         f.ToolStripButtonNeu.PerformClick()
                         Assert.Equal("", f.fgB(2, 1))
                         Assert.Equal("", f.Notiz.Text)
+                        ' Open asks about unsaved edits first, as New does.
+                        f.fgB.Select(1, 1, 1, 1)
+                        Tippen(f.fgB, "010124", "-100")
+                        Dim vorher As Integer = UI.Meldungen.Count
+                        UI.Antworten.Enqueue(DialogResult.No)
                         Dateiwahl(datei)
                         f.ÖffnenToolStripMenuItem.PerformClick()
+                        Assert.Equal(vorher + 1, UI.Meldungen.Count)
                         Assert.Equal("01.02.2024", f.fgB(2, 1))
                         Assert.Equal(430.0, CDbl(f.fgB(2, 2)))
                         Assert.Equal("12", f.fgB(2, 4))
-                        Assert.Equal("Kredit Autohaus", f.Notiz.Text)
+                        Assert.Equal(notiz, f.Notiz.Text)
                         Assert.Equal(0, f.TabA.TabPages(1).ImageIndex)
+                        ' Delete on a row is an edit: New asks again.
+                        Taste(f.fgB, Keys.Delete)
+                        UI.Antworten.Enqueue(DialogResult.No)
+                        f.ToolStripButtonNeu.PerformClick()
+                        Assert.Equal(vorher + 2, UI.Meldungen.Count)
                     End Using
                 End Sub)
     End Sub
