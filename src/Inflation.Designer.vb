@@ -606,7 +606,7 @@
 		'
 		'Zeitraum
 		'
-		Me.Zeitraum.DataType = GetType(Short)
+		Me.Zeitraum.DataType = GetType(Integer)
 		Me.Zeitraum.DisplayFormat.FormatType = CType(10, C1.Win.C1Input.FormatTypeEnum)
 		Me.Zeitraum.DisplayFormat.Inherit = CType(220, C1.Win.C1Input.FormatInfoInheritFlags)
 		Me.Zeitraum.EmptyAsNull = True

@@ -19,11 +19,7 @@ Public Class Inflation
     Dim effektivzins,
    hi1, hi2, hi3, inflFAktor As Double
     Dim BetragnachInflation As Double
-    ''' <summary>
-    ''' Int16 holds at most 32767, so a span longer than about 89 years of days fits neither here
-    ''' nor in the Short-typed Zeitraum box.
-    ''' </summary>
-    Dim tage As Int16
+    Dim tage As Integer
     Dim DivText As String
 
     Private Sub TextBox_Leave_Zahl(ByVal sender As Object, ByVal e As System.EventArgs) Handles Anfvermögen.Leave, Zins.Leave
@@ -188,8 +184,8 @@ Public Class Inflation
         Try
             ToolStrip1.Focus()
             If datenänderung = True Then
-                ' Only Yes or No is offered. Callers go on with leeren or Close whatever the
-                ' answer is.
+                ' Only Yes or No is offered. A save that fails or is cancelled leaves
+                ' datenänderung set, and the callers then stop before leeren.
                 Dim messageboxvbyesno As Object = MsgBox("Nicht gespeicherte Daten gehen beim Beenden oder Wechsel innerhalb des Programms verloren." & Chr(13) & "Wir empfehlen Ihnen Ihre Eingaben zu speichern." & Chr(13) & Chr(13) & "Möchten Sie nun speichern ?", MsgBoxStyle.YesNo, "Speichern")
                 If messageboxvbyesno = MsgBoxResult.No Then
                     datenänderung = False
@@ -366,12 +362,15 @@ Public Class Inflation
     End Sub
 
     Private Sub ÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripMenuItem.Click
+        Änderungscheck()
+        If datenänderung = True Then Exit Sub
         öffnen()
         Ausblenden()
     End Sub
 
     Private Sub ToolStripButtonNeu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonNeu.Click
         Änderungscheck()
+        If datenänderung = True Then Exit Sub
         leeren()
     End Sub
 
@@ -454,6 +453,7 @@ Public Class Inflation
     End Sub
     Private Sub NeuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NeuToolStripMenuItem.Click
         Änderungscheck()
+        If datenänderung = True Then Exit Sub
         leeren()
     End Sub
 
@@ -616,7 +616,7 @@ Public Class Inflation
             If Convert.ToString(fgVW(18, 1)) <> "" Then Kopfzeile = Kopfzeile + Chr(13) + fgVW(18, 1)
             If Convert.ToString(fgVW(19, 1)) <> "" Then Kopfzeile = Kopfzeile + Chr(13) + fgVW(19, 1)
             fgG.Rows(2).DataType = GetType(Date)
-            fgG.Rows(3).DataType = GetType(Date)
+            fgG.Rows(4).DataType = GetType(Date)
             fgG.Rows(9).DataType = GetType(Date)
 
             Excel_Export(fgG, Excel_Speicherort, True)

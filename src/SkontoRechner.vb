@@ -108,7 +108,8 @@ Public Class SkontoRechner
             ' Same focus move as on closing, so a pending edit is counted.
             ToolStrip1.Focus()
             If datenänderung = True Then
-                ' There is no Cancel here: callers go on to clear or close whatever the answer.
+                ' There is no Cancel here. A save that fails or is cancelled leaves datenänderung
+                ' set, and the callers then stop.
                 Dim r = MsgBox("Nicht gespeicherte Daten gehen beim Beenden oder Wechsel innerhalb des Programms verloren." & Chr(13) & "Wir empfehlen Ihnen Ihre Eingaben zu speichern." & Chr(13) & Chr(13) & "Möchten Sie nun speichern ?", MsgBoxStyle.YesNo, "Speichern")
                 If r = MsgBoxResult.No Then
                     datenänderung = False
@@ -259,6 +260,8 @@ Public Class SkontoRechner
         speichernunter()
     End Sub
     Private Sub ÖffnenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripMenuItem.Click
+        Änderungscheck()
+        If datenänderung = True Then Exit Sub
         öffnen()
         ' After opening, results stay hidden until Berechnen is run again.
         Ausblenden()
@@ -266,6 +269,7 @@ Public Class SkontoRechner
 
     Private Sub ToolStripButtonNeu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonNeu.Click
         Änderungscheck()
+        If datenänderung = True Then Exit Sub
         leeren()
     End Sub
     Private Sub SkontoRechner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -341,6 +345,7 @@ Public Class SkontoRechner
     End Sub
     Private Sub NeuToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NeuToolStripMenuItem.Click
         Änderungscheck()
+        If datenänderung = True Then Exit Sub
         leeren()
     End Sub
     Private Sub BeendenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BeendenToolStripMenuItem.Click

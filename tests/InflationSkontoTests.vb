@@ -35,6 +35,10 @@ Public Class InflationSkontoTests
                         f.Berechnen.PerformClick()
                         Assert.Equal(-1620, CInt(f.Zeitraum.Value))
                         Assert.Equal(Math.Round(10000 * 1.035 ^ 4.5, 2), CDbl(f.EV.Value))
+                        ' A hundred years are 36000 days.
+                        f.Anfdatum.Value = #1/1/1950# : f.Enddatum.Value = #1/1/2050#
+                        f.Berechnen.PerformClick()
+                        Assert.Equal(36000, CInt(f.Zeitraum.Value))
                         Assert.True(f.Ergbox.Visible)
                     End Using
                 End Sub)
@@ -83,9 +87,13 @@ Public Class InflationSkontoTests
                         Eingabe(f.Anfvermögen, "5000", f.Zins)
                         f.Berechnen.PerformClick()
                         Dim vorher As Integer = UI.Meldungen.Count
+                        ' Yes with a cancelled save dialog keeps the inputs.
+                        UI.Antworten.Enqueue(DialogResult.Yes)
+                        f.ToolStripButtonNeu.PerformClick()
+                        Assert.Equal(5000.0, CDbl(f.Anfvermögen.Value))
                         UI.Antworten.Enqueue(DialogResult.No)
                         f.ToolStripButtonNeu.PerformClick()
-                        Assert.Equal(vorher + 1, UI.Meldungen.Count)
+                        Assert.Equal(vorher + 2, UI.Meldungen.Count)
                         Assert.Equal(0.0, CDbl(f.Anfvermögen.Value))
                         Assert.Equal(Today, CDate(f.Enddatum.Value))
                         Assert.False(f.Ergbox.Visible)
@@ -103,8 +111,13 @@ Public Class InflationSkontoTests
                         Dateiwahl(datei)
                         f.SpeichernUnterToolStripMenuItem1.PerformClick()
                         f.ToolStripButtonNeu.PerformClick()
+                        ' Open asks about unsaved edits first, as New does.
+                        Eingabe(f.Anfvermögen, "700", f.Zins)
+                        Dim vorher As Integer = UI.Meldungen.Count
+                        UI.Antworten.Enqueue(DialogResult.No)
                         Dateiwahl(datei)
                         f.ÖffnenToolStripMenuItem.PerformClick()
+                        Assert.Equal(vorher + 1, UI.Meldungen.Count)
                         Assert.Equal(2500.0, CDbl(f.Anfvermögen.Value))
                         Assert.Equal(#3/1/2021#, CDate(f.Anfdatum.Value))
                         Assert.Equal(1.5, CDbl(f.Zins.Value))
@@ -182,9 +195,13 @@ Public Class InflationSkontoTests
                         f.Show()
                         Eingabe(f.Betrag, "800", f.Zins)
                         Dim vorher As Integer = UI.Meldungen.Count
+                        ' Yes with a cancelled save dialog keeps the inputs.
+                        UI.Antworten.Enqueue(DialogResult.Yes)
+                        f.NeuToolStripMenuItem.PerformClick()
+                        Assert.Equal(800.0, CDbl(f.Betrag.Value))
                         UI.Antworten.Enqueue(DialogResult.No)
                         f.NeuToolStripMenuItem.PerformClick()
-                        Assert.Equal(vorher + 1, UI.Meldungen.Count)
+                        Assert.Equal(vorher + 2, UI.Meldungen.Count)
                         Assert.Equal(0.0, CDbl(f.Betrag.Value))
                         Assert.Equal("Skonto - Geldanlagen", f.Text)
                     End Using
@@ -201,8 +218,13 @@ Public Class InflationSkontoTests
                         Dateiwahl(datei)
                         f.ToolStripButtonSpeichern.PerformClick()
                         f.ToolStripButtonNeu.PerformClick()
+                        ' Open asks about unsaved edits first, as New does.
+                        Eingabe(f.Betrag, "900", f.Zins)
+                        Dim vorher As Integer = UI.Meldungen.Count
+                        UI.Antworten.Enqueue(DialogResult.No)
                         Dateiwahl(datei)
                         f.ÖffnenToolStripMenuItem.PerformClick()
+                        Assert.Equal(vorher + 1, UI.Meldungen.Count)
                         Assert.Equal(1200.0, CDbl(f.Betrag.Value))
                         Assert.Equal(3.0, CDbl(f.Skonto.Value))
                         Assert.Equal(8, CInt(f.T1.Value))
