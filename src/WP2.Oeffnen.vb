@@ -216,6 +216,7 @@ Partial Public Class WP2
    Private Sub ToolStripButtonNeu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonNeu.Click
 
       Änderungscheck()
+      If datenänderung = True Then Exit Sub
       leeren()
    End Sub
 

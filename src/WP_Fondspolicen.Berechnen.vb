@@ -176,6 +176,7 @@ Partial Public Class WP_Fondspolicen
 
     Private Sub NeuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NeuToolStripMenuItem.Click
         Call Änderungscheck()
+        If datenänderung = True Then Exit Sub
         Call leeren()
     End Sub
 

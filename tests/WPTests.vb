@@ -199,6 +199,11 @@ Public Class WPTests
                               Sparplan(f)
                               f.check6.Checked = False
                               f.fgzins(1, 1) = "01.01.2030" : f.fgzins(1, 2) = "4" : f.fgzins(1, 3) = "1"
+                              ' An edit, then New, Yes and a cancelled save dialog: the plan stays.
+                              f.Fixkosten.Focus() : f.Fixkosten.Text = "12" : f.Zins.Focus()
+                              UI.Antworten.Enqueue(DialogResult.Yes)
+                              f.ToolStripButtonNeu.PerformClick()
+                              Assert.Equal(100.0, CDbl(f.Betrag.Value))
                               Dateiwahl(datei)
                               f.SpeichernUnterToolStripMenuItem1.PerformClick()
                               ' The .RSE is the binary grid that öffnen reads, not an Excel workbook.
@@ -313,6 +318,11 @@ Public Class WPTests
                                f.rb2.Checked = True
                                f.Ablaufleistung.Value = 50000
                                f.GebDatum.Value = #5/6/1970#
+                               ' An edit, then New, Yes and a cancelled save dialog: the plan stays.
+                               f.Agio.Focus() : f.Agio.Text = "3" : f.Betrag.Focus()
+                               UI.Antworten.Enqueue(DialogResult.Yes)
+                               f.ToolStripButtonNeu.PerformClick()
+                               Assert.Equal(50000.0, CDbl(f.Ablaufleistung.Value))
                                Dateiwahl(datei)
                                f.SpeichernUnterToolStripMenuItem1.PerformClick()
                                f.ToolStripButtonNeu.PerformClick()
