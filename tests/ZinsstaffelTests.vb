@@ -189,6 +189,9 @@ Public Class ZinsstaffelTests
                         Konto(f)
                         f.Combo4.SelectedIndex = 7
                         f.fgVerr(1, 1) = "31.03." : f.fgVerr(2, 1) = "30.06." : f.fgVerr(3, 1) = "30.09."
+                        ' A note longer than a 128-byte record.
+                        Dim notiz As String = "Girokonto" & New String("."c, 200)
+                        f.Notiz.Value = notiz
                         f.Berechnen.PerformClick()
                         Dim saldo As Double = CDbl(f.Endsaldo.Value)
                         Assert.InRange(saldo, 7158.38, 7158.4)
@@ -201,6 +204,7 @@ Public Class ZinsstaffelTests
                         f.ÖffnenToolStripMenuItem.PerformClick()
                         Assert.Equal(7, f.Combo4.SelectedIndex)
                         Assert.Equal("30.06.", CStr(f.fgVerr(2, 1)))
+                        Assert.Equal(notiz, f.Notiz.Text)
                         UI.Dialoge.Remove(GetType(Zinsstaffel_Abfrage))
                         f.Berechnen.PerformClick()
                         Assert.True(f.GroupBoxE.Visible)
