@@ -365,7 +365,7 @@ Public Class BarwertRechner
                 ' The note is kept beside the grid file as "Barwertrechner_Notiz_<name>" without
                 ' extension, written as record 1. öffnen reads back the same name.
                 Dateibezeichnung = Pfad & "\Barwertrechner" & "_" & "Notiz" & "_" & Dateiname_S
-                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
+                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Notizsatzlänge)
                 FilePutObject(1, Notiz.Text, 1)
                 FileClose(1)
                 datok = True
@@ -392,7 +392,7 @@ Public Class BarwertRechner
                 Pfad = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 Dateiname_S = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
                 Dateibezeichnung = Pfad & "\Barwertrechner" & "_" & "Notiz" & "_" & Dateiname_S
-                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
+                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Notizsatzlänge)
                 FilePutObject(1, Notiz.Text, 1)
                 FileClose(1)
                 datok = True
@@ -430,7 +430,7 @@ Public Class BarwertRechner
                 Pfad = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
                 Dateiname_S = System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
                 Dateibezeichnung = Pfad & "\Barwertrechner" & "_" & "Notiz" & "_" & Dateiname_S
-                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
+                FileOpen(1, Dateibezeichnung, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Notizsatzlänge)
                 ' The tab icon shows whether the loaded note is non-empty.
                 FileGetObject(1, Notiz.Value, 1)
                 FileClose(1)

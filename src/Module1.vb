@@ -23,6 +23,9 @@ Module Module1
     Public Fußtext As String = "Geldanlagen"
     Public Extra_Headline As String = ""
     Public Excel_Speicherort As String = appdatapath & "\Excel_Export.xls"
+    ' Record length of Barwert's and Zinsstaffel's note files (OpenMode.Random), the largest
+    ' allowed, so a long note fits in record 1. Their save and open must use the same value.
+    Public Const Notizsatzlänge As Integer = 32767
 
     Public abbrech As Boolean
     Public existiert As Boolean

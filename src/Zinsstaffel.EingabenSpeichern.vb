@@ -258,7 +258,7 @@ Partial Public Class Zinsstaffel
                 ' The note file's layout is fixed by record number: 1 note, 2 Combo4 index, 3
                 ' combo7 index, 4 account close date, 5 combo9 index. The write order has to stay
                 ' in step with these numbers.
-                FileOpen(1, dateipfad_notiz, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
+                FileOpen(1, dateipfad_notiz, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Notizsatzlänge)
                 FilePutObject(1, Notiz.Value, 1)
                 FilePutObject(1, Combo4.SelectedIndex, 2)
                 FilePutObject(1, combo7.SelectedIndex, 3)
@@ -312,7 +312,7 @@ Partial Public Class Zinsstaffel
                 fgZins.SaveGrid(dateipfad_zins, FileFormatEnum.Binary, FileFlags.AsDisplayed, System.Text.Encoding.Default)
                 FileClose(1)
                 ' The same records 1 to 29 as speichernunter writes.
-                FileOpen(1, dateipfad_notiz, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
+                FileOpen(1, dateipfad_notiz, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Notizsatzlänge)
                 FilePutObject(1, Notiz.Value, 1)
                 FilePutObject(1, Combo4.SelectedIndex, 2)
                 FilePutObject(1, combo7.SelectedIndex, 3)

@@ -57,7 +57,7 @@ Partial Public Class Zinsstaffel
                     ' opens the project. Fields not yet read keep the values set by leeren.
                     Try
                         '=============== Notiz lesen
-                        FileOpen(1, Dateiname_Notizen, OpenMode.Random, OpenAccess.Default, OpenShare.Default, 32767)
+                        FileOpen(1, Dateiname_Notizen, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Notizsatzlänge)
                         FileGetObject(1, Notiz.Value, 1)
                         ' Passing a property such as SelectedIndex to FileGetObject works because
                         ' Visual Basic copies the ByRef result back into the property after the
