@@ -62,13 +62,12 @@ Public Class AllroundBarwertTests
 
     ''' <summary>Types into the grid's current cell as the user does, Enter after each text.</summary>
     Private Shared Sub Tippen(ByVal g As C1FlexGrid, ParamArray texte() As String)
-        Dim taste = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim enter = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim zeichen = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each t In texte
             For Each c In t
-                taste.Invoke(g, {New KeyPressEventArgs(c)})
+                zeichen.Invoke(g, {New KeyPressEventArgs(c)})
             Next
-            enter.Invoke(g, {New KeyEventArgs(Keys.Enter)})
+            Taste(g, Keys.Enter)
         Next
     End Sub
 
@@ -416,9 +415,8 @@ Public Class AllroundBarwertTests
                         Tippen(f.fgB, "010124", "-5000")
                         f.fgB.Select(2, 1, 2, 1)
                         Tippen(f.fgB, "1.2.2024", "430")
-                        Dim taste = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
                         For Each k In {Keys.F2, Keys.Down, Keys.Down, Keys.Down, Keys.Down, Keys.Enter}
-                            taste.Invoke(f.fgB, {New KeyEventArgs(k)})
+                            Taste(f.fgB, k)
                         Next
                         Tippen(f.fgB, "5")
                         Assert.Equal("12 jährlich", f.fgB(2, 3))
